@@ -1,0 +1,38 @@
+Namespace DataAccess
+Module PayloadPacker
+    ''' <summary>
+    ''' Merge together multiple byte arrays
+    ''' </summary>
+    ''' <param name="listOfArrays"></param>
+    ''' <returns></returns>
+    Public Function PackRecords(ByVal listOfArrays As Byte()()) As Byte()
+        Dim totalSize As Integer
+        Dim BufferSize As Integer = 26
+
+        For Each byteItem As Byte() In listOfArrays
+            totalSize += byteItem.Length - BufferSize
+        Next
+        totalSize += BufferSize
+        Dim xreturn(totalSize - 1) As Byte
+
+
+        Dim counter As Integer
+        Dim xTracker As Integer
+
+        For Each byteItem As Byte() In listOfArrays
+            If (counter = 0) Then
+                Array.Copy(byteItem, xreturn, byteItem.Length)
+                xreturn(24) = listOfArrays.Length
+                Array.Copy(a.A(CType(totalSize, UInt64), 2, True), 0, xreturn, 8, 2)
+                xTracker += byteItem.Length
+            Else
+                byteItem(BufferSize + 1) = CType(counter << 4, Byte)
+                Array.Copy(byteItem, BufferSize, xreturn, xTracker, byteItem.Length - BufferSize)
+                xTracker += byteItem.Length - BufferSize
+            End If
+            counter += 1
+        Next
+        Return xreturn
+    End Function
+End Module
+End Namespace

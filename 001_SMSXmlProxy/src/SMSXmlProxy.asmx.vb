@@ -532,6 +532,7 @@ Public Class SMSXmlProxy
     Private Sub SetupClientConnection(ByRef G4TAPI As SMSXmlWebService8.SMSXMLWebServiceClient, Server As String, Username As String, Password As String)
 
         Dim myBindings As WSHttpBinding = CType(G4TAPI.Endpoint.Binding, System.ServiceModel.WSHttpBinding)
+        If New Uri(Server).Scheme = Uri.UriSchemeHttp Then myBindings.Security.Mode = SecurityMode.None
         Dim myEndpoint As EndpointIdentity = G4TAPI.Endpoint.Address.Identity
         Dim myHeaders(-1) As AddressHeader
         Dim myEndpointAddress As EndpointAddress = New System.ServiceModel.EndpointAddress(New Uri(Server), myEndpoint, myHeaders)

@@ -108,7 +108,7 @@ Namespace SMSXmlWebService8
                 Return Me.ActivitySearchMethodField
             End Get
             Set
-                If (Me.ActivitySearchMethodField.Equals(value) Is false) Then
+                If (Me.ActivitySearchMethodField.Equals(value) <> true) Then
                     Me.ActivitySearchMethodField = value
                     Me.RaisePropertyChanged("ActivitySearchMethod")
                 End If
@@ -121,7 +121,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityAlarmEventTypeField
             End Get
             Set
-                If (Me.SearchActivityAlarmEventTypeField.Equals(value) Is false) Then
+                If (Me.SearchActivityAlarmEventTypeField.Equals(value) <> true) Then
                     Me.SearchActivityAlarmEventTypeField = value
                     Me.RaisePropertyChanged("SearchActivityAlarmEventType")
                 End If
@@ -134,7 +134,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityCardHolderIDField
             End Get
             Set
-                If (Me.SearchActivityCardHolderIDField.Equals(value) Is false) Then
+                If (Me.SearchActivityCardHolderIDField.Equals(value) <> true) Then
                     Me.SearchActivityCardHolderIDField = value
                     Me.RaisePropertyChanged("SearchActivityCardHolderID")
                 End If
@@ -147,7 +147,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityCardNumberField
             End Get
             Set
-                If (Me.SearchActivityCardNumberField.Equals(value) Is false) Then
+                If (Me.SearchActivityCardNumberField.Equals(value) <> true) Then
                     Me.SearchActivityCardNumberField = value
                     Me.RaisePropertyChanged("SearchActivityCardNumber")
                 End If
@@ -160,7 +160,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityClearedStatusField
             End Get
             Set
-                If (Me.SearchActivityClearedStatusField.Equals(value) Is false) Then
+                If (Me.SearchActivityClearedStatusField.Equals(value) <> true) Then
                     Me.SearchActivityClearedStatusField = value
                     Me.RaisePropertyChanged("SearchActivityClearedStatus")
                 End If
@@ -173,7 +173,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityCustomerCodeField
             End Get
             Set
-                If (Me.SearchActivityCustomerCodeField.Equals(value) Is false) Then
+                If (Me.SearchActivityCustomerCodeField.Equals(value) <> true) Then
                     Me.SearchActivityCustomerCodeField = value
                     Me.RaisePropertyChanged("SearchActivityCustomerCode")
                 End If
@@ -190,7 +190,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityDateTimeField
             End Get
             Set
-                If (Me.SearchActivityDateTimeField.Equals(value) Is false) Then
+                If (Me.SearchActivityDateTimeField.Equals(value) <> true) Then
                     Me.SearchActivityDateTimeField = value
                     Me.RaisePropertyChanged("SearchActivityDateTime")
                 End If
@@ -203,7 +203,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityDeviceTypeField
             End Get
             Set
-                If (Me.SearchActivityDeviceTypeField.Equals(value) Is false) Then
+                If (Me.SearchActivityDeviceTypeField.Equals(value) <> true) Then
                     Me.SearchActivityDeviceTypeField = value
                     Me.RaisePropertyChanged("SearchActivityDeviceType")
                 End If
@@ -216,7 +216,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityFromDateTimeField
             End Get
             Set
-                If (Me.SearchActivityFromDateTimeField.Equals(value) Is false) Then
+                If (Me.SearchActivityFromDateTimeField.Equals(value) <> true) Then
                     Me.SearchActivityFromDateTimeField = value
                     Me.RaisePropertyChanged("SearchActivityFromDateTime")
                 End If
@@ -229,7 +229,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityFromTxnIDField
             End Get
             Set
-                If (Me.SearchActivityFromTxnIDField.Equals(value) Is false) Then
+                If (Me.SearchActivityFromTxnIDField.Equals(value) <> true) Then
                     Me.SearchActivityFromTxnIDField = value
                     Me.RaisePropertyChanged("SearchActivityFromTxnID")
                 End If
@@ -246,7 +246,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityTextField
             End Get
             Set
-                If (Object.ReferenceEquals(Me.SearchActivityTextField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.SearchActivityTextField, value) <> true) Then
                     Me.SearchActivityTextField = value
                     Me.RaisePropertyChanged("SearchActivityText")
                 End If
@@ -259,7 +259,7 @@ Namespace SMSXmlWebService8
                 Return Me.SearchActivityToDateTimeField
             End Get
             Set
-                If (Me.SearchActivityToDateTimeField.Equals(value) Is false) Then
+                If (Me.SearchActivityToDateTimeField.Equals(value) <> true) Then
                     Me.SearchActivityToDateTimeField = value
                     Me.RaisePropertyChanged("SearchActivityToDateTime")
                 End If
@@ -272,7 +272,7 @@ Namespace SMSXmlWebService8
                 Return Me.SortOrderField
             End Get
             Set
-                If (Me.SortOrderField.Equals(value) Is false) Then
+                If (Me.SortOrderField.Equals(value) <> true) Then
                     Me.SortOrderField = value
                     Me.RaisePropertyChanged("SortOrder")
                 End If
@@ -422,7 +422,7 @@ Namespace SMSXmlWebService8
                 Return Me.AckDateField
             End Get
             Set
-                If (Me.AckDateField.Equals(value) Is false) Then
+                If (Me.AckDateField.Equals(value) <> true) Then
                     Me.AckDateField = value
                     Me.RaisePropertyChanged("AckDate")
                 End If
@@ -435,7 +435,7 @@ Namespace SMSXmlWebService8
                 Return Me.AckUserNameField
             End Get
             Set
-                If (Object.ReferenceEquals(Me.AckUserNameField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.AckUserNameField, value) <> true) Then
                     Me.AckUserNameField = value
                     Me.RaisePropertyChanged("AckUserName")
                 End If
@@ -448,7 +448,7 @@ Namespace SMSXmlWebService8
                 Return Me.AckedFlagField
             End Get
             Set
-                If (Me.AckedFlagField.Equals(value) Is false) Then
+                If (Me.AckedFlagField.Equals(value) <> true) Then
                     Me.AckedFlagField = value
                     Me.RaisePropertyChanged("AckedFlag")
                 End If
@@ -461,7 +461,7 @@ Namespace SMSXmlWebService8
                 Return Me.ActivityCategoryField
             End Get
             Set
-                If (Me.ActivityCategoryField.Equals(value) Is false) Then
+                If (Me.ActivityCategoryField.Equals(value) <> true) Then
                     Me.ActivityCategoryField = value
                     Me.RaisePropertyChanged("ActivityCategory")
                 End If
@@ -474,7 +474,7 @@ Namespace SMSXmlWebService8
                 Return Me.AlarmEventTypeField
             End Get
             Set
-                If (Me.AlarmEventTypeField.Equals(value) Is false) Then
+                If (Me.AlarmEventTypeField.Equals(value) <> true) Then
                     Me.AlarmEventTypeField = value
                     Me.RaisePropertyChanged("AlarmEventType")
                 End If
@@ -487,7 +487,7 @@ Namespace SMSXmlWebService8
                 Return Me.AlarmIDField
             End Get
             Set
-                If (Me.AlarmIDField.Equals(value) Is false) Then
+                If (Me.AlarmIDField.Equals(value) <> true) Then
                     Me.AlarmIDField = value
                     Me.RaisePropertyChanged("AlarmID")
                 End If
@@ -500,7 +500,7 @@ Namespace SMSXmlWebService8
                 Return Me.CardHolderIDField
             End Get
             Set
-                If (Me.CardHolderIDField.Equals(value) Is false) Then
+                If (Me.CardHolderIDField.Equals(value) <> true) Then
                     Me.CardHolderIDField = value
                     Me.RaisePropertyChanged("CardHolderID")
                 End If
@@ -513,7 +513,7 @@ Namespace SMSXmlWebService8
                 Return Me.CardNumberField
             End Get
             Set
-                If (Me.CardNumberField.Equals(value) Is false) Then
+                If (Me.CardNumberField.Equals(value) <> true) Then
                     Me.CardNumberField = value
                     Me.RaisePropertyChanged("CardNumber")
                 End If
@@ -526,7 +526,7 @@ Namespace SMSXmlWebService8
                 Return Me.ChainIDField
             End Get
             Set
-                If (Me.ChainIDField.Equals(value) Is false) Then
+                If (Me.ChainIDField.Equals(value) <> true) Then
                     Me.ChainIDField = value
                     Me.RaisePropertyChanged("ChainID")
                 End If
@@ -539,7 +539,7 @@ Namespace SMSXmlWebService8
                 Return Me.ClearedFlagField
             End Get
             Set
-                If (Me.ClearedFlagField.Equals(value) Is false) Then
+                If (Me.ClearedFlagField.Equals(value) <> true) Then
                     Me.ClearedFlagField = value
                     Me.RaisePropertyChanged("ClearedFlag")
                 End If
@@ -552,7 +552,7 @@ Namespace SMSXmlWebService8
                 Return Me.CompanyField
             End Get
             Set
-                If (Object.ReferenceEquals(Me.CompanyField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.CompanyField, value) <> true) Then
                     Me.CompanyField = value
                     Me.RaisePropertyChanged("Company")
                 End If
@@ -565,7 +565,7 @@ Namespace SMSXmlWebService8
                 Return Me.CompanyIDField
             End Get
             Set
-                If (Me.CompanyIDField.Equals(value) Is false) Then
+                If (Me.CompanyIDField.Equals(value) <> true) Then
                     Me.CompanyIDField = value
                     Me.RaisePropertyChanged("CompanyID")
                 End If
@@ -578,7 +578,7 @@ Namespace SMSXmlWebService8
                 Return Me.CustomerCodeField
             End Get
             Set
-                If (Me.CustomerCodeField.Equals(value) Is false) Then
+                If (Me.CustomerCodeField.Equals(value) <> true) Then
                     Me.CustomerCodeField = value
                     Me.RaisePropertyChanged("CustomerCode")
                 End If
@@ -591,7 +591,7 @@ Namespace SMSXmlWebService8
                 Return Me.DeviceIDField
             End Get
             Set
-                If (Me.DeviceIDField.Equals(value) Is false) Then
+                If (Me.DeviceIDField.Equals(value) <> true) Then
                     Me.DeviceIDField = value
                     Me.RaisePropertyChanged("DeviceID")
                 End If
@@ -604,7 +604,7 @@ Namespace SMSXmlWebService8
                 Return Me.DeviceNumberField
             End Get
             Set
-                If (Me.DeviceNumberField.Equals(value) Is false) Then
+                If (Me.DeviceNumberField.Equals(value) <> true) Then
                     Me.DeviceNumberField = value
                     Me.RaisePropertyChanged("DeviceNumber")
                 End If
@@ -617,7 +617,7 @@ Namespace SMSXmlWebService8
                 Return Me.DeviceTypeField
             End Get
             Set
-                If (Me.DeviceTypeField.Equals(value) Is false) Then
+                If (Me.DeviceTypeField.Equals(value) <> true) Then
                     Me.DeviceTypeField = value
                     Me.RaisePropertyChanged("DeviceType")
                 End If
@@ -630,7 +630,7 @@ Namespace SMSXmlWebService8
                 Return Me.DeviceTypeEnumeratedField
             End Get
             Set
-                If (Me.DeviceTypeEnumeratedField.Equals(value) Is false) Then
+                If (Me.DeviceTypeEnumeratedField.Equals(value) <> true) Then
                     Me.DeviceTypeEnumeratedField = value
                     Me.RaisePropertyChanged("DeviceTypeEnumerated")
                 End If
@@ -643,7 +643,7 @@ Namespace SMSXmlWebService8
                 Return Me.DoorControlUnitIDField
             End Get
             Set
-                If (Me.DoorControlUnitIDField.Equals(value) Is false) Then
+                If (Me.DoorControlUnitIDField.Equals(value) <> true) Then
                     Me.DoorControlUnitIDField = value
                     Me.RaisePropertyChanged("DoorControlUnitID")
                 End If
@@ -656,7 +656,7 @@ Namespace SMSXmlWebService8
                 Return Me.EmployeeNumberField
             End Get
             Set
-                If (Object.ReferenceEquals(Me.EmployeeNumberField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.EmployeeNumberField, value) <> true) Then
                     Me.EmployeeNumberField = value
                     Me.RaisePropertyChanged("EmployeeNumber")
                 End If
@@ -669,7 +669,7 @@ Namespace SMSXmlWebService8
                 Return Me.PriorityField
             End Get
             Set
-                If (Me.PriorityField.Equals(value) Is false) Then
+                If (Me.PriorityField.Equals(value) <> true) Then
                     Me.PriorityField = value
                     Me.RaisePropertyChanged("Priority")
                 End If
@@ -682,7 +682,7 @@ Namespace SMSXmlWebService8
                 Return Me.ResetFlagField
             End Get
             Set
-                If (Me.ResetFlagField.Equals(value) Is false) Then
+                If (Me.ResetFlagField.Equals(value) <> true) Then
                     Me.ResetFlagField = value
                     Me.RaisePropertyChanged("ResetFlag")
                 End If
@@ -695,7 +695,7 @@ Namespace SMSXmlWebService8
                 Return Me.ResponseMnemonicField
             End Get
             Set
-                If (Me.ResponseMnemonicField.Equals(value) Is false) Then
+                If (Me.ResponseMnemonicField.Equals(value) <> true) Then
                     Me.ResponseMnemonicField = value
                     Me.RaisePropertyChanged("ResponseMnemonic")
                 End If
@@ -708,7 +708,7 @@ Namespace SMSXmlWebService8
                 Return Me.TimeZoneCodeField
             End Get
             Set
-                If (Object.ReferenceEquals(Me.TimeZoneCodeField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.TimeZoneCodeField, value) <> true) Then
                     Me.TimeZoneCodeField = value
                     Me.RaisePropertyChanged("TimeZoneCode")
                 End If
@@ -721,7 +721,7 @@ Namespace SMSXmlWebService8
                 Return Me.TxnConditionNameField
             End Get
             Set
-                If (Object.ReferenceEquals(Me.TxnConditionNameField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.TxnConditionNameField, value) <> true) Then
                     Me.TxnConditionNameField = value
                     Me.RaisePropertyChanged("TxnConditionName")
                 End If
@@ -737,7 +737,7 @@ Namespace SMSXmlWebService8
                 Return Me.WhenField
             End Get
             Set
-                If (Me.WhenField.Equals(value) Is false) Then
+                If (Me.WhenField.Equals(value) <> true) Then
                     Me.WhenField = value
                     Me.RaisePropertyChanged("When")
                 End If
@@ -750,7 +750,7 @@ Namespace SMSXmlWebService8
                 Return Me.WhereField
             End Get
             Set
-                If (Object.ReferenceEquals(Me.WhereField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.WhereField, value) <> true) Then
                     Me.WhereField = value
                     Me.RaisePropertyChanged("Where")
                 End If
@@ -768,7 +768,7 @@ Namespace SMSXmlWebService8
                 Return Me.WhoField
             End Get
             Set
-                If (Object.ReferenceEquals(Me.WhoField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.WhoField, value) <> true) Then
                     Me.WhoField = value
                     Me.RaisePropertyChanged("Who")
                 End If
@@ -821,7 +821,7 @@ Namespace SMSXmlWebService8
             Set
                 ' Reference comparison, as for the other strings: an equal but distinct string
                 ' still counts as a change.
-                If (Object.ReferenceEquals(Me.FirstNameField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.FirstNameField, value) <> true) Then
                     Me.FirstNameField = value
                     Me.RaisePropertyChanged("FirstName")
                 End If
@@ -834,7 +834,7 @@ Namespace SMSXmlWebService8
                 Return Me.LastNameField
             End Get
             Set
-                If (Object.ReferenceEquals(Me.LastNameField, value) Is false) Then
+                If (Object.ReferenceEquals(Me.LastNameField, value) <> true) Then
                     Me.LastNameField = value
                     Me.RaisePropertyChanged("LastName")
                 End If

@@ -583,7 +583,7 @@ Namespace SMSXmlWebService8
         ''' Forwards to the overload that takes userState, passing Nothing, so completions from this
         ''' overload cannot be told apart by UserState.
         ''' </summary>
-        Public Sub QUARIRIAGetCommandsAsync(ByVal DeviceCommandRequest As SMS_Xml_Proxy.SMSXmlWebService8.XML_GetDeviceCommandRequest)
+        Public Overloads Sub QUARIRIAGetCommandsAsync(ByVal DeviceCommandRequest As SMS_Xml_Proxy.SMSXmlWebService8.XML_GetDeviceCommandRequest)
             Me.QUARIRIAGetCommandsAsync(DeviceCommandRequest, Nothing)
         End Sub
         

@@ -1552,7 +1552,7 @@ Public Module AMAGAddon2
     Public Function MagstripeDecodeForward(Binary As String, Start_ As Integer) As String
         Dim Result As New StringBuilder
         Dim BCD As Integer
-        For i As Integer = Start_ To Binary.Length - 3 Step 5
+        For i As Integer = Start_ To Binary.Length - 4 Step 5
             BCD = Convert.ToInt32(Common.ReverseString(Binary.Substring(i, 4)), 2)
             Result.Append(Chr(BCD + 48))
         Next

@@ -260,7 +260,7 @@ Public Class CardHolder : Inherits WebControls.WebControl
                 output.Write("<table width=""100%"">")
                 'PERSONAL FIELDS HERE
 
-                For Each Data In PersonalDatas
+                For Each Data As KeyValuePair(Of String, String) In PersonalDatas
 
                     ' Keys are encoded here because AddRow writes names as given. A key containing
                     ' "!" makes both the name and the value bold.

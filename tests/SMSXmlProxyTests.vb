@@ -139,4 +139,19 @@ Public Class SMSXmlProxyTests
     Public Sub LoginWithAWrongPasswordIsFalse()
         Assert.Equal("false", Soap("QUARIRIALogin", "7", "", "wrong").Value)
     End Sub
+
+    ' J17, the proxy's public copy: a missing key gives the default without storing it; Save and a
+    ' new instance bring the values back.
+    <Fact>
+    Public Sub SettingsDicRoundTrip()
+        Dim Folder As String = Path.Combine(Path.GetTempPath, "smsxmlproxy-" & Guid.NewGuid.ToString("N"))
+        Dim Settings As New SMS_Xml_Proxy.SettingsDic("Settings.xml", Folder)
+        Assert.Equal("sql1", Settings("Server", "sql1"))
+        Settings("User") = "bob"
+        Settings.Save()
+        Dim Again As New SMS_Xml_Proxy.SettingsDic("Settings.xml", Folder)
+        Assert.Equal("bob", Again("User"))
+        Assert.False(Again.SettingsInternal.ContainsKey("Server"))
+        Directory.Delete(Folder, True)
+    End Sub
 End Class

@@ -105,7 +105,7 @@ Friend Module DatabaseHelpers
             ' ASCII encoding turns characters outside its range into question marks, so texts that
             ' differ only in such characters hash the same.
             bytes = sha1.ComputeHash(System.Text.Encoding.ASCII.GetBytes(val.ToString))
-            sCheckSum = NativeUtilities.A(bytes, -1, False)
+            sCheckSum = Common.GetHexString(bytes, -1, False)
         Catch ex As Exception
             sCheckSum = da.LocalizedStrings.B()
         End Try
@@ -303,7 +303,7 @@ Friend Module DatabaseHelpers
             ' An entry equal to aj() is replaced by the value read from the registry under aw()
             ' and aX().
             If result(0) = da.LocalizedStrings.aj() Then
-                result(0) = NativeUtilities.ep(RegistryHive.LocalMachine, da.LocalizedStrings.aw(), da.LocalizedStrings.aX(), da.LocalizedStrings.B())
+                result(0) = Common.RegQuickRead(RegistryHive.LocalMachine, da.LocalizedStrings.aw(), da.LocalizedStrings.aX(), da.LocalizedStrings.B())
             End If
 
             Return result
@@ -463,7 +463,7 @@ Friend Module DatabaseHelpers
     ''' <summary>
     ''' Nothing, DBNull and any parse failure all yield strDefaultValue, read with CDate under the
     ''' current culture. With a format, the value must be a string, and it is parsed exactly with
-    ''' provider NativeUtilities.eg.
+    ''' provider Common.CultureUS.
     ''' </summary>
     Public Function ParseDateSafe(ByVal value As Object, _
                                   Optional ByVal strFormatToParse As String = Nothing, _
@@ -477,7 +477,7 @@ Friend Module DatabaseHelpers
                 If strFormatToParse Is Nothing Then
                     Return CType(value, Date)
                 Else
-                    Return CType(DateTime.ParseExact(CType(value, String), strFormatToParse, NativeUtilities.eg), Date)
+                    Return CType(DateTime.ParseExact(CType(value, String), strFormatToParse, Common.CultureUS), Date)
                 End If
             End If
 

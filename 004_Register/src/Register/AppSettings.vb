@@ -19,7 +19,7 @@ Public Class AppSettings
     ''' <summary>
     ''' Get a setting, optionally storing the default value when it is missing
     ''' </summary>
-    Default Public ReadOnly Property Item(ByVal Setting, Optional ByVal DefaultValue = Nothing, Optional ByVal SetDefault As Boolean = False, Optional ByVal SaveNow As Boolean = False)
+    Default Public ReadOnly Property Item(ByVal Setting As String, Optional ByVal DefaultValue As Object = Nothing, Optional ByVal SetDefault As Boolean = False, Optional ByVal SaveNow As Boolean = False)
         Get
             If HasSetting(Setting) = True Then
                 Return localAppSettings(Setting)

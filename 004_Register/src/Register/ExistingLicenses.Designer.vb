@@ -40,7 +40,7 @@ Partial Class ExistingLicenses
         '
         'LicenseListView
         '
-        Me.LicenseListView.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ProductColumn, Me.SerialNumberColumn, Me.InvalidLicenseColumn, Me.VersionColumn, Me.ClientLicensesColumn, Me.TrialColumn, Me.TrainingColumn, Me.RegistrationDateColumn, Me.ExpiredColumn})
+        Me.LicenseListView.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ProductColumn, Me.SerialNumberColumn, Me.VersionColumn, Me.ClientLicensesColumn, Me.RegistrationDateColumn, Me.TrialColumn, Me.TrainingColumn, Me.ExpiredColumn, Me.InvalidLicenseColumn})
         Me.LicenseListView.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LicenseListView.Font = New System.Drawing.Font(My.Resources.Names.Titillium_Regular, 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LicenseListView.FullRowSelect = True
@@ -59,7 +59,7 @@ Partial Class ExistingLicenses
         '
         'SerialNumberColumn
         '
-        Me.SerialNumberColumn.Text = My.Resources.Names.MachineIdString
+        Me.SerialNumberColumn.Text = My.Resources.Names.SerialNumber
         Me.SerialNumberColumn.Width = 150
         '
         'VersionColumn
@@ -74,21 +74,21 @@ Partial Class ExistingLicenses
         '
         'TrialColumn
         '
-        Me.TrialColumn.Text = My.Resources.Names.RegistrationDate
+        Me.TrialColumn.Text = My.Resources.Names.Trial
         '
         'TrainingColumn
         '
-        Me.TrainingColumn.Text = My.Resources.Names.ExpirationDate
+        Me.TrainingColumn.Text = My.Resources.Names.Training
         Me.TrainingColumn.Width = 80
         '
         'RegistrationDateColumn
         '
-        Me.RegistrationDateColumn.Text = My.Resources.Names.Training
+        Me.RegistrationDateColumn.Text = My.Resources.Names.RegistrationDate
         Me.RegistrationDateColumn.Width = 70
         '
         'ExpiredColumn
         '
-        Me.ExpiredColumn.Text = My.Resources.Names.Trial
+        Me.ExpiredColumn.Text = My.Resources.Names.Expired
         Me.ExpiredColumn.Width = 81
         '
         'HeaderPanel
@@ -112,7 +112,7 @@ Partial Class ExistingLicenses
         '
         'InvalidLicenseColumn
         '
-        Me.InvalidLicenseColumn.Text = My.Resources.Names.SerialNumber
+        Me.InvalidLicenseColumn.Text = My.Resources.Names.InvalidLicense
         Me.InvalidLicenseColumn.Width = 40
         '
         'ExistingLicenses

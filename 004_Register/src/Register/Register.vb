@@ -52,7 +52,7 @@ Public Class Register
             Dim a = arg.Split("="c)
             Select Case a(0)
                 Case T.ProductName : ProductName_ = a(1).Replace(T.Tilde, T.Percent)
-                Case T.BackgroundMode : closeWhenLicensed = CBool(a(1))
+                Case T.BackgroundMode : BackgroundMode = CBool(a(1)) : closeWhenLicensed = BackgroundMode
                 Case T.ProductFamily : ProductFamily = a(1)
                 Case T.ProductVersion : ProductVersion = CInt(a(1))
                 Case T.CheckDate : CheckDate = True

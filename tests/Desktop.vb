@@ -37,11 +37,14 @@ Public Class Desktop
         Return False
     End Function
 
-    ''' <summary>The text on the screen, as tesseract reads a screenshot of it.</summary>
-    Public Function ScreenText() As String
-        Dim Shot As String = Path.Combine(Path.GetTempPath, "screen-" & Process.Id & ".png")
-        Run("import", "-window root " & Shot)
-        Return Run("tesseract", Shot & " -")
+    ''' <summary>
+    ''' The text of a window (the whole screen by default), less its first Left pixels, as tesseract
+    ''' reads a screenshot of it enlarged.
+    ''' </summary>
+    Public Shared Function ScreenText(Optional ByVal Window As String = "root", Optional ByVal Left As Integer = 0) As String
+        Dim Shot As String = Path.Combine(Path.GetTempPath, "screen-" & Window & ".png")
+        Run("import", "-window " & Window & " -crop +" & Left & "+0 +repage -resize 300% " & Shot)
+        Return Run("tesseract", Shot & " - --psm 6")
     End Function
 
     Public Sub Key(ByVal Name As String)

@@ -42,18 +42,11 @@ Public Class RegisterTests
         Thread.Sleep(1500)
     End Sub
 
-    ''' <summary>The text of one window (less its first Left pixels), enlarged for tesseract.</summary>
-    Private Shared Function Read(Id As String, Left As Integer) As String
-        Dim Shot As String = Path.Combine(Path.GetTempPath, "register-" & Id & ".png")
-        Desktop.Run("import", "-window " & Id & " -crop +" & Left & "+0 +repage -resize 300% " & Shot)
-        Return Desktop.Run("tesseract", Shot & " - --psm 6")
-    End Function
-
     ''' <summary>The message box's text (beside its icon), then Return to close it.</summary>
     Private Shared Function Message(Program As Desktop) As String
         Assert.True(Program.WaitForWindow("^App$", 30))
         Thread.Sleep(1000)
-        Dim Text As String = Read(Desktop.Run("xdotool", "search --name ""^App$""").Trim, 50)
+        Dim Text As String = Desktop.ScreenText(Desktop.Run("xdotool", "search --name ""^App$""").Trim, 50)
         Program.Key("Return")
         Thread.Sleep(1000)
         Return Text.Replace(vbLf, " ")
@@ -65,7 +58,7 @@ Public Class RegisterTests
             Click(25, 206) ' I'm Online Now: off shows the offline panel with the request code
             ' tesseract reads this font's J as j, l or I.
             Dim Plain = Function(t As String) t.ToUpper.Replace("L", "J").Replace("I", "J")
-            Dim Text As String = Read(Window(), 0)
+            Dim Text As String = Desktop.ScreenText(Window())
             Assert.Contains("Request", Text)
             Assert.Contains(Plain(New GalderoLicense("Demo").GetRequestCode()), Plain(Text))
         End Using
@@ -78,7 +71,7 @@ Public Class RegisterTests
             Thread.Sleep(3000)
             ' The stand-in answers an empty serial: no error box, and the serial box stays empty.
             Assert.Equal("", Desktop.Run("xdotool", "search --name ""^App$""").Trim)
-            Assert.DoesNotMatch("[0-9A-Z]{4}-", Read(Window(), 0))
+            Assert.DoesNotMatch("[0-9A-Z]{4}-", Desktop.ScreenText(Window()))
         End Using
     End Sub
 

@@ -12,7 +12,7 @@ Public Class WebConfigHelperTests
         Using Program As New Desktop(Exe, "IISApp=shop", "SQLServer=db1")
             Assert.True(Program.WaitForWindow("Configure ASP.NET Permissions"))
             Assert.True(Program.WaitForWindow("WebConfigHelper"))
-            Dim Text As String = Program.ScreenText()
+            Dim Text As String = Desktop.ScreenText()
             Assert.Contains("Unable to configure", Text)
             Assert.Contains("Local Path for the application: shop", Text)
             Program.Key("Return")

@@ -15,13 +15,13 @@ Module CommonDatabase
 
 #Region "WIN32 APIs"
 
-    Private Declare Function SQLAllocConnect Lib "odbc32.dll" (ByVal henv As Integer, ByRef phdbc As Integer) As Integer
-    Private Declare Function SQLAllocEnv Lib "odbc32.dll" (ByRef phenv As Integer) As Integer
-    Private Declare Function SQLBrowseConnect Lib "odbc32.dll" (ByVal hdbc As Integer, ByVal szConnStrIn As String, ByVal cbConnStrIn As Integer, ByVal szConnStrOut As String, ByVal cbConnStrOutMax As Integer, ByRef pcbconnstrout As Integer) As Integer
-    Private Declare Function SQLDisconnect Lib "odbc32.dll" (ByVal hdbc As Integer) As Integer
-    Private Declare Function SQLError Lib "odbc32.dll" (ByVal henv As Integer, ByVal hdbc As Integer, ByVal hstmt As Integer, ByVal szSqlState As String, ByRef pfNativeError As Integer, ByVal szErrorMsg As String, ByVal cbErrorMsgMax As Integer, ByRef pcbErrorMsg As Integer) As Integer
-    Private Declare Function SQLFreeConnect Lib "odbc32.dll" (ByVal hdbc As Integer) As Integer
-    Private Declare Function SQLFreeEnv Lib "odbc32.dll" (ByVal henv As Integer) As Integer
+    Private Declare Function SQLAllocConnect Lib "odbc32.dll" (ByVal henv As IntPtr, ByRef phdbc As IntPtr) As Integer
+    Private Declare Function SQLAllocEnv Lib "odbc32.dll" (ByRef phenv As IntPtr) As Integer
+    Private Declare Function SQLBrowseConnect Lib "odbc32.dll" (ByVal hdbc As IntPtr, ByVal szConnStrIn As String, ByVal cbConnStrIn As Integer, ByVal szConnStrOut As String, ByVal cbConnStrOutMax As Integer, ByRef pcbconnstrout As Integer) As Integer
+    Private Declare Function SQLDisconnect Lib "odbc32.dll" (ByVal hdbc As IntPtr) As Integer
+    Private Declare Function SQLError Lib "odbc32.dll" (ByVal henv As IntPtr, ByVal hdbc As IntPtr, ByVal hstmt As IntPtr, ByVal szSqlState As String, ByRef pfNativeError As Integer, ByVal szErrorMsg As String, ByVal cbErrorMsgMax As Integer, ByRef pcbErrorMsg As Integer) As Integer
+    Private Declare Function SQLFreeConnect Lib "odbc32.dll" (ByVal hdbc As IntPtr) As Integer
+    Private Declare Function SQLFreeEnv Lib "odbc32.dll" (ByVal henv As IntPtr) As Integer
 
     ''' <summary>
     ''' Filled only by LoadDbTypeMap, so it is empty until that runs. Reading an unmapped type
@@ -128,6 +128,8 @@ Module CommonDatabase
 
         Catch ex As Exception
             Return ""
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -197,12 +199,16 @@ Module CommonDatabase
     Public Function GetCreateTableSQL(server As String, database As String, table As String) As String
 
         Dim cn As New SqlConnection(GetCnString(server, database))
-        cn.Open()
-        Dim cmd As New SqlCommand("Select * From " & table, cn)
-        Dim rdr As SqlDataReader = cmd.ExecuteReader(CommandBehavior.SchemaOnly)
-        Dim schema As DataTable = rdr.GetSchemaTable()
-        cn.Close()
-        rdr.Close()
+        Dim schema As DataTable
+        Try
+            cn.Open()
+            Dim cmd As New SqlCommand("Select * From " & table, cn)
+            Dim rdr As SqlDataReader = cmd.ExecuteReader(CommandBehavior.SchemaOnly)
+            schema = rdr.GetSchemaTable()
+            rdr.Close()
+        Finally
+            cn.Close()
+        End Try
 
         Dim r As DataRow
         Dim s As String = "CREATE TABLE " & table & " (" & vbCrLf
@@ -331,7 +337,8 @@ Module CommonDatabase
     ''' <returns>names of SQL servers in an array</returns>
     Public Function GetSQLServerList() As String()
 
-        Dim henv, hdbc, outLength As Integer
+        Dim henv, hdbc As IntPtr
+        Dim outLength As Integer
         Dim s, x As String
 
         ' The browse reply is written into this 1024-character buffer, so a longer server list is

@@ -41,7 +41,7 @@ Class ListViewComparer
             ' Numbers compare by value only when both sides are numeric, so "9" sorts before "10".
             ' Mixed values or plain text fall through to a string compare.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
-                Return Val(string_x).CompareTo(Val(string_y))
+                Return CDbl(string_x).CompareTo(CDbl(string_y))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return Date.Parse(string_x).CompareTo(Date.Parse(string_y))
             Else
@@ -49,7 +49,7 @@ Class ListViewComparer
             End If
         Else
             If IsNumeric(string_x) And IsNumeric(string_y) Then
-                Return Val(string_y).CompareTo(Val(string_x))
+                Return CDbl(string_y).CompareTo(CDbl(string_x))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return Date.Parse(string_y).CompareTo(Date.Parse(string_x))
             Else

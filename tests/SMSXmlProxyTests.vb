@@ -87,6 +87,8 @@ Public Class SMSXmlProxyTests
         Assert.Equal("DOOR_DEVICE", Devices(3).Element(L + "DeviceType").Value)
         Assert.Equal("ERROR", Devices(2).Element(L + "Status").Element(L + "StatusCode").Value)
         Assert.Contains("No device DOOR_DEVICE 99", Devices(2).Element(L + "Status").Element(L + "StatusDescription").Value)
+        ' More devices than one wait can hold are asked ten at a time, and each answers.
+        Assert.Equal(70, DeviceStatus(Generation, Enumerable.Repeat("DOOR_DEVICE 2", 70).ToArray).Length)
     End Sub
 
     ' J2: each command reaches the device, the proxy waits its delay, and the status shows it.

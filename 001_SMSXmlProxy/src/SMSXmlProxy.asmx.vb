@@ -167,12 +167,18 @@ Public Class SMSXmlProxy
                 DeviceStatusRequestDocument7(i7).DeviceID = DeviceStatusRequestDocument(i7).DeviceID
                 DeviceStatusRequestDocument7(i7).DeviceType = DeviceStatusRequestDocument(i7).DeviceType
 
+                ManualResetEvents(i7).Dispose()
                 ManualResetEvents(i7) = GetDeviceStatusAsync7(Server, Username, Password, DeviceStatusRequestDocument7(i7))
                 If (i7 + 1) Mod 10 = 0 Then
-                    EventWaitHandle.WaitAll(ManualResetEvents)
+                    For w7 As Integer = i7 - 9 To i7
+                        ManualResetEvents(w7).WaitOne()
+                    Next
                 End If
             Next
-            EventWaitHandle.WaitAll(ManualResetEvents)
+            For w7 As Integer = 0 To ManualResetEvents.Length - 1
+                ManualResetEvents(w7).WaitOne()
+                ManualResetEvents(w7).Dispose()
+            Next
             GetDeviceStatusResponses7.Sort(New DeviceStatusComparer7)
 
 
@@ -210,12 +216,18 @@ Public Class SMSXmlProxy
                 ' The local device types follow the older service, so convert by name.
                 DeviceStatusRequestDocument8(i8).DeviceType = [Enum].Parse(GetType(SMSXmlWebService8.enDeviceTypes), DeviceStatusRequestDocument(i8).DeviceType.ToString)
 
+                ManualResetEvents(i8).Dispose()
                 ManualResetEvents(i8) = GetDeviceStatusAsync8(Server, Username, Password, DeviceStatusRequestDocument8(i8))
                 If (i8 + 1) Mod 10 = 0 Then
-                    EventWaitHandle.WaitAll(ManualResetEvents)
+                    For w8 As Integer = i8 - 9 To i8
+                        ManualResetEvents(w8).WaitOne()
+                    Next
                 End If
             Next
-            EventWaitHandle.WaitAll(ManualResetEvents)
+            For w8 As Integer = 0 To ManualResetEvents.Length - 1
+                ManualResetEvents(w8).WaitOne()
+                ManualResetEvents(w8).Dispose()
+            Next
             GetDeviceStatusResponses8.Sort(New DeviceStatusComparer8)
 
 
@@ -326,6 +338,8 @@ Public Class SMSXmlProxy
             GetDeviceStatusResponses8.Add(DeviceStatus8(0))
         End SyncLock
 
+        CloseClient(CType(sender, SMS_Xml_Proxy.SMSXmlWebService8.SMSXMLWebServiceClient))
+
         CType(e.UserState, EventWaitHandle).Set()
 
     End Sub
@@ -380,6 +394,7 @@ Public Class SMSXmlProxy
                     Thread.Sleep(SendDeviceCommandRequestDocument(CommandNum).Delay)
                 End If
             Next
+            CloseClient(G4TAPI8)
         End If
 
     End Sub
@@ -453,6 +468,7 @@ Public Class SMSXmlProxy
                 AlarmClearRequestDocument8(0).AlarmID = AlarmClearRequestDocument.AlarmID
                 AlarmClearRequestDocument8(0).Message = AlarmClearRequestDocument.Message
                 G4TAPI8.QUARIRIAClearOutstandingAlarm(AlarmClearRequestDocument8)
+                CloseClient(G4TAPI8)
             End If
         End If
 
@@ -494,6 +510,7 @@ Public Class SMSXmlProxy
             SystemParameters.SystemStartDate = Params8.SystemStartDate
             SystemParameters.UTC = Params8.UTC
             SystemParameters.UTCTimeOffsetMins = Params8.UTCTimeOffsetMins
+            CloseClient(G4TAPI8)
         End If
         Return SystemParameters
     End Function
@@ -518,6 +535,7 @@ Public Class SMSXmlProxy
             SetupClientConnection(G4TAPI8, Server, UserName, Password)
 
             LoggedIn = G4TAPI8.QUARIRIALogin
+            CloseClient(G4TAPI8)
         End If
 
         Return LoggedIn
@@ -537,12 +555,25 @@ Public Class SMSXmlProxy
         Dim myHeaders(-1) As AddressHeader
         Dim myEndpointAddress As EndpointAddress = New System.ServiceModel.EndpointAddress(New Uri(Server), myEndpoint, myHeaders)
 
+        G4TAPI.Abort()
         G4TAPI = New SMS_Xml_Proxy.SMSXmlWebService8.SMSXMLWebServiceClient(myBindings, myEndpointAddress)
 
         G4TAPI.ClientCredentials.UserName.UserName = Username
         G4TAPI.ClientCredentials.UserName.Password = Password
         G4TAPI.ClientCredentials.ServiceCertificate.Authentication.CertificateValidationMode = X509CertificateValidationMode.ChainTrust
 
+    End Sub
+
+    Private Sub CloseClient(ByVal G4TAPI As SMSXmlWebService8.SMSXMLWebServiceClient)
+        Try
+            If G4TAPI.State = CommunicationState.Faulted Then
+                G4TAPI.Abort()
+            Else
+                G4TAPI.Close()
+            End If
+        Catch ex As Exception
+            G4TAPI.Abort()
+        End Try
     End Sub
 
     Private Function ValidateServerCertificate(

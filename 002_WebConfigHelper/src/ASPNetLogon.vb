@@ -227,9 +227,9 @@ Public Class ASPNetLogon
                             Dim myQueryResults As New ManagementObjectSearcher(myQuery)
 
                             For Each service As ManagementBaseObject In myQueryResults.Get()
-                                WindowsUserTextBox.Text = service.Properties("startname").Value.ToString
-                                If WindowsUserTextBox.Text = "LocalSystem" Then
-                                    WindowsUserTextBox.Text = ""
+                                user = service.Properties("startname").Value.ToString
+                                If user = "LocalSystem" Then
+                                    user = ""
                                 End If
                             Next
                         Else

@@ -45,10 +45,10 @@ Public Class Camera
         Else
             ' If Android, use JPEG instead (MJPEG breaks the browser)
             ' Except for Firefox, which functions normally.
-            If (Me.Page.Request.UserAgent.ToLower.Contains("android") AndAlso Not Me.Page.Request.UserAgent.ToLower.Contains("firefox")) Then eCameraFormat = Format.CamJpg
+            If (If(Me.Page.Request.UserAgent, "").ToLower.Contains("android") AndAlso Not If(Me.Page.Request.UserAgent, "").ToLower.Contains("firefox")) Then eCameraFormat = Format.CamJpg
 
             ' If Internet Explorer, use JPEG instead (MJPEG is very heavy)
-            If (Me.Page.Request.UserAgent.ToLower.Contains("msie")) Then eCameraFormat = Format.CamJpg
+            If (If(Me.Page.Request.UserAgent, "").ToLower.Contains("msie")) Then eCameraFormat = Format.CamJpg
         End If
 
         Select Case Vendor

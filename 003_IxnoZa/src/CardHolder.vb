@@ -163,7 +163,7 @@ Public Class CardHolder : Inherits WebControls.WebControl
         End If
 
         'Fingerprint Icon
-        If Page.Request.UserAgent.Contains("HarmonyBrowser") AndAlso Fingerprint IsNot Nothing AndAlso Display = DisplayEnum.Normal Then
+        If Page.Request.UserAgent IsNot Nothing AndAlso Page.Request.UserAgent.Contains("HarmonyBrowser") AndAlso Fingerprint IsNot Nothing AndAlso Display = DisplayEnum.Normal Then
             output.Write("</td><td align=""right"">")
             output.Write("<a href=""harmony://verifyFingerprint/" & Common.GetHexString(Me.Fingerprint, -1, False) & """>")
             output.Write("<img width=""24"" height=""24"" src=""images/fingerprint.png"" align=right class=""showNotes"" title=""Fingerprint""/>")

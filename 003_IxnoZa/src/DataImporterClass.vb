@@ -537,13 +537,13 @@ Public Class DataImporterClass
         If Import.Visitor Then
             If MandatoryVisitorPDF.ContainsKey(Import.CompanyID) Then
                 l = MandatoryVisitorPDF(Import.CompanyID)
-            ElseIf MandatoryVisitorPDF.Count Then
+            ElseIf MandatoryVisitorPDF.Count AndAlso MandatoryVisitorPDF.ContainsKey(CompanyIDs(0)) Then
                 l = MandatoryVisitorPDF(CompanyIDs(0))
             End If
         Else
             If MandatoryCardHolderPDF.ContainsKey(Import.CompanyID) Then
                 l = MandatoryCardHolderPDF(Import.CompanyID)
-            ElseIf MandatoryCardHolderPDF.Count Then
+            ElseIf MandatoryCardHolderPDF.Count AndAlso MandatoryCardHolderPDF.ContainsKey(CompanyIDs(0)) Then
                 l = MandatoryCardHolderPDF(CompanyIDs(0))
             End If
         End If
@@ -633,7 +633,9 @@ Public Class DataImporterClass
                         Try
                             Dim Import As DataImport
                             Import = bf.ReadObject(fs)
-                            DataImports.Add(Import)
+                            SyncLock DataImportsLock
+                                DataImports.Add(Import)
+                            End SyncLock
                             RaiseEvent Changed(Import)
                             Log_("Loaded import from disk", Import)
                         Catch ex As Exception
@@ -671,7 +673,7 @@ Public Class DataImporterClass
         Dim line As String
         Dim FingerprintLength As String
         Dim Stalled As Boolean
-        Dim DummyImport As New DataImport
+        Dim DummyImport As DataImport = CreateImport()
 
         If SaveImports Then LoadImports()
         Do Until StopIt
@@ -1364,7 +1366,7 @@ SkipNotes:
                                 sb.Append(" select " & Import.CardID & "," & n - 1 & ",'" & EscapeSQL(Import.Fields("PersonalData" & n)) & "'," & SqlNumber(Import.Fields("CompanyID")) & ",0,0,'2035-12-31 23:59:59.000' union all")
                             End If
                         Next
-                        If sb.Length Then
+                        If sb.ToString.EndsWith("union all") Then
                             sb = sb.Remove(sb.Length - "union all".Length, "union all".Length)
                             DCMultimax.CommandText = sb.ToString
                             DCMultimax.ExecuteNonQuery()
@@ -1948,11 +1950,11 @@ SkipNotes:
                             End If
                         End If
                     Case Else
-                        If Import.Fields.ContainsKey("CardNumber") AndAlso SafeInt(Import.Fields.ContainsKey("CardNumber")) Then
+                        If Import.Fields.ContainsKey("CardNumber") AndAlso SafeInt(Import.Fields("CardNumber")) Then
                             dict("CardNumber") = Import.Fields("CardNumber")
                         End If
                         If Import.Fields.ContainsKey("CredentialNumber") AndAlso
-                            SafeInt(Import.Fields.ContainsKey("CredentialNumber")) Then
+                            SafeInt(Import.Fields("CredentialNumber")) Then
                             dict("CustomerCodeNumber") = Import.Fields("CredentialNumber")
                         End If
 
@@ -2101,86 +2103,89 @@ Optional BatchSupport As Boolean = Nothing)
             cn.Open()
         End If
 
-        Dim dr As SqlDataReader
-        Dim FoundOne As DateTime = Now
-        Do
+        Try
+            Dim dr As SqlDataReader
+            Dim FoundOne As DateTime = Now
+            Do
 
-            Threading.Thread.Sleep(500)
-            ' The inner join drops rows whose status has no MessageTable entry, so such a status
-            ' is never seen here.
-            DCImport.CommandText = "SELECT  DataImportTable.RecordCount, MessageTable.RecordStatus, " &
-            " MessageTable.Message FROM         MessageTable INNER JOIN " +
-            If(Import.Visitor, "Visitor", "") + "DataImportTable ON MessageTable.RecordStatus = " +
-            If(Import.Visitor, "Visitor", "") + "DataImportTable.RecordStatus where BatchReference = '" & Import.GUID.ToString & "'"
-            dr = DCImport.ExecuteReader
-            Dim Count As Integer = 0
-            Dim CountNon0 As Integer = 0
-            Dim lookup As New Dictionary(Of Integer, Integer)
-            Dim statusmessages As New Dictionary(Of Integer, String)
-            While dr.Read
-                Import.RecordStatus = dr("RecordStatus")
-                Import.RecordStatusMessage = dr("Message")
-                RecordFound = True
-
-                Count += 1
-                If dr("RecordStatus") <> 0 Then CountNon0 += 1
-                lookup(dr("RecordCount")) = dr("RecordStatus")
-                statusmessages(dr("RecordStatus")) = dr("Message")
-
-            End While
-            dr.Close()
-            ' With BatchSupport several rows share the BatchReference. The first row not at 1
-            ' decides the status, and the loop ends only when no row is still at 0.
-            If BatchSupport Then
-                For Each kvp In lookup
-                    If kvp.Value <> 1 Then
-                        Import.RecordStatus = kvp.Value
-                        Import.RecordStatusMessage = statusmessages(Import.RecordStatus)
-                        Exit For
-                    End If
-                Next
-            End If
-
-            If ErrorRecordStatusesToIgnore.ContainsKey(Import.RecordRequest) AndAlso
-                    ErrorRecordStatusesToIgnore(Import.RecordRequest).Contains(Import.RecordStatus) Then
-                Import.RecordStatus = RecordStatuses.The_record_has_been_successfully_imported
-            End If
-
-            'Mixed Group reader Issue. When you remove from one group, the CardID record also gets deleted (as far as I can tell), leaving no further records when you try to remove the 2nd item from group.
-            'For now, we'll just wave that error aside, and mark it as complete 
-            If Import.RecordStatus = RecordStatuses.The_access_code_already_exists Then
-                Import.RecordStatus = RecordStatuses.The_record_has_been_successfully_imported
-            End If
-
-            Select Case Import.RecordStatus
-                ' -1 (not yet set) and 0 (pending) keep polling; the timeout counts from when this
-                ' method started.
-                Case -1, 0
-                    If DateDiff(DateInterval.Second, FoundOne, Now) > Timeout_ Then
-                        Throw New Exception(Import.RecordStatusMessage & " (timeout)")
-                    End If
-
-                Case RecordStatuses.The_record_has_been_successfully_imported
-                    If BatchSupport Then
-                        If Count = CountNon0 Then
-                            RecordFound = True
-                            Exit Do
-                        End If
-                        Continue Do
-                    End If
+                Threading.Thread.Sleep(500)
+                ' The inner join drops rows whose status has no MessageTable entry, so such a status
+                ' is never seen here.
+                DCImport.CommandText = "SELECT  DataImportTable.RecordCount, MessageTable.RecordStatus, " &
+                " MessageTable.Message FROM         MessageTable INNER JOIN " +
+                If(Import.Visitor, "Visitor", "") + "DataImportTable ON MessageTable.RecordStatus = " +
+                If(Import.Visitor, "Visitor", "") + "DataImportTable.RecordStatus where BatchReference = '" & Import.GUID.ToString & "'"
+                dr = DCImport.ExecuteReader
+                Dim Count As Integer = 0
+                Dim CountNon0 As Integer = 0
+                Dim lookup As New Dictionary(Of Integer, Integer)
+                Dim statusmessages As New Dictionary(Of Integer, String)
+                While dr.Read
+                    Import.RecordStatus = dr("RecordStatus")
+                    Import.RecordStatusMessage = dr("Message")
                     RecordFound = True
-                    Exit Do
-                Case Else
-                    If BatchSupport Then
-                        If Count = CountNon0 Then
-                            Throw New Exception(Import.RecordStatusMessage)
+
+                    Count += 1
+                    If dr("RecordStatus") <> 0 Then CountNon0 += 1
+                    lookup(dr("RecordCount")) = dr("RecordStatus")
+                    statusmessages(dr("RecordStatus")) = dr("Message")
+
+                End While
+                dr.Close()
+                ' With BatchSupport several rows share the BatchReference. The first row not at 1
+                ' decides the status, and the loop ends only when no row is still at 0.
+                If BatchSupport Then
+                    For Each kvp In lookup
+                        If kvp.Value <> 1 Then
+                            Import.RecordStatus = kvp.Value
+                            Import.RecordStatusMessage = statusmessages(Import.RecordStatus)
+                            Exit For
                         End If
-                        Continue Do
-                    End If
-                    Throw New Exception(Import.RecordStatusMessage)
-            End Select
-        Loop
-        If cnIsLocal Then cn.Close()
+                    Next
+                End If
+
+                If ErrorRecordStatusesToIgnore.ContainsKey(Import.RecordRequest) AndAlso
+                        ErrorRecordStatusesToIgnore(Import.RecordRequest).Contains(Import.RecordStatus) Then
+                    Import.RecordStatus = RecordStatuses.The_record_has_been_successfully_imported
+                End If
+
+                'Mixed Group reader Issue. When you remove from one group, the CardID record also gets deleted (as far as I can tell), leaving no further records when you try to remove the 2nd item from group.
+                'For now, we'll just wave that error aside, and mark it as complete 
+                If Import.RecordStatus = RecordStatuses.The_access_code_already_exists Then
+                    Import.RecordStatus = RecordStatuses.The_record_has_been_successfully_imported
+                End If
+
+                Select Case Import.RecordStatus
+                    ' -1 (not yet set) and 0 (pending) keep polling; the timeout counts from when this
+                    ' method started.
+                    Case -1, 0
+                        If DateDiff(DateInterval.Second, FoundOne, Now) > Timeout_ Then
+                            Throw New Exception(Import.RecordStatusMessage & " (timeout)")
+                        End If
+
+                    Case RecordStatuses.The_record_has_been_successfully_imported
+                        If BatchSupport Then
+                            If Count = CountNon0 Then
+                                RecordFound = True
+                                Exit Do
+                            End If
+                            Continue Do
+                        End If
+                        RecordFound = True
+                        Exit Do
+                    Case Else
+                        If BatchSupport Then
+                            If Count = CountNon0 Then
+                                Throw New Exception(Import.RecordStatusMessage)
+                            End If
+                            Continue Do
+                        End If
+                        Throw New Exception(Import.RecordStatusMessage)
+                End Select
+            Loop
+        Finally
+            If cnIsLocal Then cn.Close()
+        End Try
     End Sub
     Public Sub WaitForCardID(Import As DataImport, Optional CallGetCardID As Boolean = False, Optional DCMultimax As SqlCommand = Nothing, Optional Timeout As Integer = 30)
         Dim FoundOne As DateTime = Now

@@ -33,7 +33,7 @@ Public Class DeviceStatus
         writer.Write("<div class=""deviceStatus"">")
 
         writer.Write("<span class=""deviceStatusName"">")
-        writer.Write(DeviceName)
+        writer.Write(System.Web.HttpUtility.HtmlEncode(DeviceName))
         writer.Write("</span>")
 
         writer.Write("<div>")

@@ -7,13 +7,13 @@ Namespace DataAccess
 Friend Module DatabaseHelpers
 
     'API
-    Private Declare Function SQLAllocConnect Lib "odbc32.dll" (ByVal hEnv As Integer, ByRef hDbc As Integer) As Integer
-    Private Declare Function SQLAllocEnv Lib "odbc32.dll" (ByRef hEnv As Integer) As Integer
-    Private Declare Function SQLBrowseConnect Lib "odbc32.dll" (ByVal hDbc As Integer, ByVal szConnStrIn As String, ByVal cbConnStrIn As Integer, ByVal szConnStrOut As String, ByVal cbConnStrOutMax As Integer, ByRef pcbConnStrOut As Integer) As Integer
-    Private Declare Function SQLDisconnect Lib "odbc32.dll" (ByVal hDbc As Integer) As Integer
-    Private Declare Function SQLError Lib "odbc32.dll" (ByVal hEnv As Integer, ByVal hDbc As Integer, ByVal hStmt As Integer, ByVal szSqlState As String, ByRef pfNativeError As Integer, ByVal szErrorMsg As String, ByVal cbErrorMsgMax As Integer, ByRef pcbErrorMsg As Integer) As Integer
-    Private Declare Function SQLFreeConnect Lib "odbc32.dll" (ByVal hDbc As Integer) As Integer
-    Private Declare Function SQLFreeEnv Lib "odbc32.dll" (ByVal hEnv As Integer) As Integer
+    Private Declare Function SQLAllocConnect Lib "odbc32.dll" (ByVal hEnv As IntPtr, ByRef hDbc As IntPtr) As Integer
+    Private Declare Function SQLAllocEnv Lib "odbc32.dll" (ByRef hEnv As IntPtr) As Integer
+    Private Declare Function SQLBrowseConnect Lib "odbc32.dll" (ByVal hDbc As IntPtr, ByVal szConnStrIn As String, ByVal cbConnStrIn As Integer, ByVal szConnStrOut As String, ByVal cbConnStrOutMax As Integer, ByRef pcbConnStrOut As Integer) As Integer
+    Private Declare Function SQLDisconnect Lib "odbc32.dll" (ByVal hDbc As IntPtr) As Integer
+    Private Declare Function SQLError Lib "odbc32.dll" (ByVal hEnv As IntPtr, ByVal hDbc As IntPtr, ByVal hStmt As IntPtr, ByVal szSqlState As String, ByRef pfNativeError As Integer, ByVal szErrorMsg As String, ByVal cbErrorMsgMax As Integer, ByRef pcbErrorMsg As Integer) As Integer
+    Private Declare Function SQLFreeConnect Lib "odbc32.dll" (ByVal hDbc As IntPtr) As Integer
+    Private Declare Function SQLFreeEnv Lib "odbc32.dll" (ByVal hEnv As IntPtr) As Integer
 
     'Variables
     Public DbTypeMap As New Dictionary(Of Type, DbType)
@@ -78,7 +78,7 @@ Friend Module DatabaseHelpers
 
         Dim con As New SqlConnection(BuildConnectionString(sEreId, sDbId))
         Dim com As New SqlCommand(da.LocalizedStrings.B(), con)
-        Dim sr As SqlDataReader
+        Dim sr As SqlDataReader = Nothing
         Dim sha1 As New System.Security.Cryptography.SHA1CryptoServiceProvider
         Dim val As New StringBuilder
 
@@ -107,6 +107,8 @@ Friend Module DatabaseHelpers
             bytes = sha1.ComputeHash(System.Text.Encoding.ASCII.GetBytes(val.ToString))
             sCheckSum = Common.GetHexString(bytes, -1, False)
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
+            con.Close()
             sCheckSum = da.LocalizedStrings.B()
         End Try
 
@@ -171,15 +173,20 @@ Friend Module DatabaseHelpers
                                  ByVal sDatabase As String, _
                                  ByVal strTableName As String) As String
         Dim conn As New SqlConnection(BuildConnectionString(sHost, sDatabase))
+        Dim dt As DataTable
         conn.Open()
 
-        Dim cmd As New SqlCommand(da.LocalizedStrings.aL() & strTableName, conn)
-        Dim sdr As SqlDataReader = cmd.ExecuteReader(CommandBehavior.SchemaOnly)
+        Try
+            Dim cmd As New SqlCommand(da.LocalizedStrings.aL() & strTableName, conn)
+            Dim sdr As SqlDataReader = cmd.ExecuteReader(CommandBehavior.SchemaOnly)
 
-        Dim dt As DataTable = sdr.GetSchemaTable()
+            dt = sdr.GetSchemaTable()
 
-        conn.Close()
-        sdr.Close()
+            conn.Close()
+            sdr.Close()
+        Finally
+            conn.Close()
+        End Try
 
         Dim dr As DataRow
         Dim strSql As String = da.LocalizedStrings.al() & strTableName & da.LocalizedStrings.aM()
@@ -277,8 +284,8 @@ Friend Module DatabaseHelpers
         ' and its length is passed as the capacity.
         Dim InstanceName As String = New String(Chr(0), 1024)
         Dim ServerName As String = da.LocalizedStrings.av()
-        Dim ch1 As Integer
-        Dim ch2 As Integer
+        Dim ch1 As IntPtr
+        Dim ch2 As IntPtr
         Dim ch3 As Integer
 
         Cursor.Current = Cursors.WaitCursor

@@ -19,7 +19,9 @@ Module ProcessLookup
         End Function
 
         Public Shared Function GetParentProcessById(Id As Integer) As Process
-            Return GetParentProcessByHandle(Process.GetProcessById(Id).Handle)
+            Using Target As Process = Process.GetProcessById(Id)
+                Return GetParentProcessByHandle(Target.Handle)
+            End Using
         End Function
 
         Public Shared Function GetParentProcessByHandle(Handle As IntPtr) As Process

@@ -29,11 +29,11 @@ Namespace DataAccess
             If (_oOrderOfSort = SortOrder.Ascending) Then
                 ' Values are compared as numbers only when both cells pass IsNumeric, then as
                 ' dates only when both pass IsDate; otherwise they are compared as text.
-                If IsNumeric(itemX) And IsNumeric(itemY) Then Return Val(itemX).CompareTo(Val(itemY))
+                If IsNumeric(itemX) And IsNumeric(itemY) Then Return CDbl(itemX).CompareTo(CDbl(itemY))
                 If IsDate(itemX) And IsDate(itemY) Then Return Date.Parse(itemX).CompareTo(Date.Parse(itemY))
                 Return String.Compare(itemX, itemY)
             Else
-                If IsNumeric(itemX) And IsNumeric(itemY) Then Return Val(itemY).CompareTo(Val(itemX))
+                If IsNumeric(itemX) And IsNumeric(itemY) Then Return CDbl(itemY).CompareTo(CDbl(itemX))
                 If IsDate(itemX) And IsDate(itemY) Then Return Date.Parse(itemY).CompareTo(Date.Parse(itemX))
                 Return String.Compare(itemY, itemX)
             End If

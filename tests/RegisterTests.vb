@@ -147,6 +147,7 @@ Public Class RegisterTests
         Dim Settings As New AppSettings("RegisterTests", "Tests", RegistryHive.CurrentUser)
         Settings.localAppSettings("Name") = "Ann"
         Assert.Equal("x", Settings("Missing", "x", True))
+        Assert.Null(Settings("Unset", Nothing, True))
         Settings.Save()
         Dim Again As New AppSettings("RegisterTests", "Tests", RegistryHive.CurrentUser)
         Again.Read()

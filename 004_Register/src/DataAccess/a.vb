@@ -9,14 +9,14 @@ Module a
 
     ''' <summary>
     ''' Reads every value under the registry key into the table, or writes every entry of the table
-    ''' as a value under the key (creating it).
+    ''' that is not Nothing as a value under the key (creating it).
     ''' </summary>
     Public Sub A(ByVal Values As Hashtable, ByVal Hive As RegistryHive, ByVal Key As String, ByVal Mode As de)
         Using BaseKey As RegistryKey = RegistryKey.OpenBaseKey(Hive, RegistryView.Default)
             If Mode = de.Write Then
                 Using SubKey As RegistryKey = BaseKey.CreateSubKey(Key)
                     For Each Name In Values.Keys
-                        SubKey.SetValue(Name, Values(Name))
+                        If Values(Name) IsNot Nothing Then SubKey.SetValue(Name, Values(Name))
                     Next
                 End Using
             Else

@@ -99,7 +99,7 @@ Public Class AppSettings
         TempHash = localAppSettings.Clone()
 
         For Each key In localAppSettings.Keys
-            If Type.GetTypeCode(localAppSettings(key).GetType) = TypeCode.Object Then
+            If localAppSettings(key) IsNot Nothing AndAlso Type.GetTypeCode(localAppSettings(key).GetType) = TypeCode.Object Then
                 memStream = New MemoryStream
                 bf.Serialize(memStream, localAppSettings(key))
                 TempHash(key) = memStream.ToArray()

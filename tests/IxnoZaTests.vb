@@ -14,7 +14,7 @@ Public Class IxnoZaTests
     Private Shared Function FetchExample(UserAgent As String) As String
         Dim Port = If(Environment.GetEnvironmentVariable("WEBHOST_PORT"), "8080")
         Using Client As New Net.WebClient
-            Client.Headers(Net.HttpRequestHeader.UserAgent) = UserAgent
+            If UserAgent IsNot Nothing Then Client.Headers(Net.HttpRequestHeader.UserAgent) = UserAgent
             Return Client.DownloadString("http://127.0.0.1:" & Port & "/ixnoza/Default.aspx")
         End Using
     End Function
@@ -41,6 +41,14 @@ Public Class IxnoZaTests
         Dim Desktop = FetchExample("Mozilla/5.0 (X11; Linux x86_64) Firefox/115.0")
         Assert.Contains("axis-camera.example/axis-cgi/mjpg/video.cgi", Desktop)
         Assert.DoesNotContain("verifyFingerprint", Desktop)
+        ' A client that sends no user agent gets the page too.
+        Assert.Contains("<table class=""statusBar"">", FetchExample(Nothing))
+
+        ' A device name is shown as the text it is.
+        Dim Lab As New DeviceStatus With {.DeviceName = "R&D Lab"}
+        Dim Html As New StringWriter
+        Lab.RenderControl(New Web.UI.HtmlTextWriter(Html))
+        Assert.Contains(">R&amp;D Lab</span>", Html.ToString)
     End Sub
 
     ' Track 2 characters: 4 data bits, least significant first, then the odd parity bit.

@@ -19,7 +19,7 @@ Public Class IxnoZaTests
         End Using
     End Function
 
-    ' J10: the example page, served by the web host, renders each control; Camera and CardHolder
+    ' The example page, served by the web host, renders each control; Camera and CardHolder
     ' follow the user agent, and Camera deciphers the stored logins.
     <Fact>
     Public Sub ExamplePageRendersEveryControl()
@@ -74,7 +74,7 @@ Public Class IxnoZaTests
 
     Private Const Swipe As String = ";000123004567?"
 
-    ' J11: raw bits of a swipe give the 12 digits and the two fields; bits that hold no swipe give "0".
+    ' Raw bits of a swipe give the 12 digits and the two fields; bits that hold no swipe give "0".
     <Fact>
     Public Sub MagstripeDecodesASwipe()
         Dim Raw = ToBytes("00" & TrackBits(Swipe))
@@ -107,7 +107,7 @@ Public Class IxnoZaTests
         Next
     End Sub
 
-    ' J12: the card holder works out its status once; a status the caller set stays.
+    ' The card holder works out its status once; a status the caller set stays.
     <Fact>
     Public Sub CardHolderGetsItsStatus()
         Dim Forced As New CardHolder With {.IndividualForcedInactive = True, .InactiveDateTime = Now.AddDays(1)}
@@ -141,7 +141,7 @@ Public Class IxnoZaTests
         Assert.Equal(Expected, AMAGAddon2.GetCardStatus(Forced, Inactive, StopBadge, Lost, Now.AddDays(InactiveInDays), Now.AddDays(ActiveInDays)))
     End Sub
 
-    ' J13: events queue in the batch queue, cut to the column sizes; plain events go black at 20.
+    ' Events queue in the batch queue, cut to the column sizes; plain events go black at 20.
     <Fact>
     Public Sub LogAMAGBatchQueuesEvents()
         SyncLock LogAMAGBatchQueue
@@ -167,7 +167,7 @@ Public Class IxnoZaTests
         LogAMAGBatchQueue.Clear()
     End Sub
 
-    ' J14: a level built as GetThreatLevels builds it (BGR colour column) gets its readable colour;
+    ' A level built as GetThreatLevels builds it (BGR colour column) gets its readable colour;
     ' a level outside 1 to 5 has none.
     <Fact>
     Public Sub ThreatLevelTakesItsColours()
@@ -178,7 +178,7 @@ Public Class IxnoZaTests
         Assert.Throws(Of KeyNotFoundException)(Function() New ThreatLevelClass("Unknown", 6, Color.Black))
     End Sub
 
-    ' J16: imports are created with their GUID, queued (priority first) and counted until final.
+    ' Imports are created with their GUID, queued (priority first) and counted until final.
     <Fact>
     Public Sub DataImporterQueuesImports()
         Dim Importer As New DataImporterClass
@@ -264,7 +264,7 @@ Public Class IxnoZaTests
         Directory.Delete(Folder, True)
     End Sub
 
-    ' J17: values and read defaults are saved through Pickler and read back by a new instance.
+    ' Values and read defaults are saved through Pickler and read back by a new instance.
     <Fact>
     Public Sub SettingsRoundTrip()
         Dim Folder = TempFolder()

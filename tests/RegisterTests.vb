@@ -53,7 +53,7 @@ Public Class RegisterTests
     End Function
 
     <Fact>
-    Public Sub J18_OpensWithTheArgumentsTitleAndRequestCode()
+    Public Sub OpensWithTheArgumentsTitleAndRequestCode()
         Using Program = StartDialog("ProductName=Demo")
             Click(25, 206) ' I'm Online Now: off shows the offline panel with the request code
             ' tesseract reads this font's J as j, l or I.
@@ -65,7 +65,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J19_GetTrialIsRefusedAndNoSerialIsIssued()
+    Public Sub GetTrialIsRefusedAndNoSerialIsIssued()
         Using Program = StartDialog("ProductName=Demo")
             Click(517, 184)
             Thread.Sleep(3000)
@@ -76,7 +76,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J20_OnlineAndOfflineActivationAreRefusedAndNothingIsSaved()
+    Public Sub OnlineAndOfflineActivationAreRefusedAndNothingIsSaved()
         Dim Before As Integer = If(Directory.Exists(LicenseDir), Directory.GetFiles(LicenseDir).Length, 0)
         Using Program = StartDialog("ProductName=Demo")
             Click(519, 339) ' OK, online
@@ -90,7 +90,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J21_ExistingLicensesListsEachValueUnderItsHeader()
+    Public Sub ExistingLicensesListsEachValueUnderItsHeader()
         Dim Lic As New GalderoLicense("Demo")
         Dim L As New GalderoLicense.License("HMY8-81-0000") With {.ProductName = "Demo", .RegistrationDate = Now.AddDays(-40),
                                                                      .InvalidLicense = True, .InvalidLicenseMessage = "bad"}
@@ -112,7 +112,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J22_ClosingWithoutRegisteringExitsWithOne()
+    Public Sub ClosingWithoutRegisteringExitsWithOne()
         Using Program = StartDialog("ProductName=Demo", "BackgroundMode=False")
             CloseWindow(CLng(Window()))
             Assert.True(Program.Process.WaitForExit(20000))
@@ -121,7 +121,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J23_HasLicenseWithoutALicense()
+    Public Sub HasLicenseWithoutALicense()
         Dim Lic As New GalderoLicense("Demo") With {.LicensePath = Path.Combine(Path.GetTempPath, "no-licenses")}
         Assert.False(Lic.HasLicense(GalderoLicense.Codes.HMY8, GalderoLicense.HasLicenseOptions.None))
         Dim ex = Assert.Throws(Of GalderoLicense.NoLicenseException)(Sub() Lic.HasLicense(GalderoLicense.Codes.RHIN))
@@ -143,7 +143,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J24_SettingsAreKeptAndReturned()
+    Public Sub SettingsAreKeptAndReturned()
         Dim Settings As New AppSettings("RegisterTests", "Tests", RegistryHive.CurrentUser)
         Settings.localAppSettings("Name") = "Ann"
         Assert.Equal("x", Settings("Missing", "x", True))
@@ -172,7 +172,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J25_RecursiveFileListFindsMatchingFilesInSubfolders()
+    Public Sub RecursiveFileListFindsMatchingFilesInSubfolders()
         Dim Dir As String = Path.Combine(Path.GetTempPath, "filelist-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(Dir, "sub", "deeper"))
         For Each f In {"a.lic", "b.txt", "sub/c.lic", "sub/deeper/d.lic"}

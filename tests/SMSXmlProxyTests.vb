@@ -77,7 +77,7 @@ Public Class SMSXmlProxyTests
         Return Soap("QUARIRIAGetDeviceStatus", Generation, "<DeviceStatusRequestDocument>" & Requests & "</DeviceStatusRequestDocument>").Descendants(L + "XML_DeviceStatus").ToArray
     End Function
 
-    ' J1: statuses as the stand-in holds them, sorted by description; the unknown device comes
+    ' Statuses as the stand-in holds them, sorted by description; the unknown device comes
     ' back as the proxy's own ERROR entry carrying the server's message.
     <Theory, InlineData("7"), InlineData("8")>
     Public Sub GetDeviceStatusSortsByDescriptionWithErrorEntry(ByVal Generation As String)
@@ -91,7 +91,7 @@ Public Class SMSXmlProxyTests
         Assert.Equal(70, DeviceStatus(Generation, Enumerable.Repeat("DOOR_DEVICE 2", 70).ToArray).Length)
     End Sub
 
-    ' J2: each command reaches the device, the proxy waits its delay, and the status shows it.
+    ' Each command reaches the device, the proxy waits its delay, and the status shows it.
     <Theory, InlineData("7"), InlineData("8")>
     Public Sub SendDeviceCommandChangesTheDoor(ByVal Generation As String)
         For Each Step_ In {New With {.Code = 1, .Delay = 500, .Status = "UNLOCKED"}, New With {.Code = 2, .Delay = 0, .Status = "LOCKED"}}
@@ -105,7 +105,7 @@ Public Class SMSXmlProxyTests
         Next
     End Sub
 
-    ' J3: acknowledge, then clear; a cleared alarm is gone, so clearing it again fails.
+    ' Acknowledge, then clear; a cleared alarm is gone, so clearing it again fails.
     <Theory, InlineData("7"), InlineData("8")>
     Public Sub ClearOutstandingAlarmAcknowledgesThenRemoves(ByVal Generation As String)
         Dim Replies As New List(Of String)
@@ -119,7 +119,7 @@ Public Class SMSXmlProxyTests
         Assert.Contains("No outstanding alarm 501", Replies(2))
     End Sub
 
-    ' J4: the server's clock and time zone.
+    ' The server's clock and time zone.
     <Theory, InlineData("7"), InlineData("8")>
     Public Sub GetSystemParametersGivesTheServersClockAndZone(ByVal Generation As String)
         Dim Reply As XElement = Soap("QUARIRIAGetSystemParameters", Generation, "").Element(L + "QUARIRIAGetSystemParametersResult")
@@ -129,20 +129,20 @@ Public Class SMSXmlProxyTests
         Assert.Equal(New Date(2000, 1, 1), Xml.XmlConvert.ToDateTime(Reply.Element(L + "SystemStartDate").Value, Xml.XmlDateTimeSerializationMode.Unspecified))
     End Sub
 
-    ' J5: the configured user logs in.
+    ' The configured user logs in.
     <Theory, InlineData("7"), InlineData("8")>
     Public Sub LoginWithTheRightPassword(ByVal Generation As String)
         Assert.Equal("true", Soap("QUARIRIALogin", Generation, "").Value)
     End Sub
 
-    ' J5: a wrong password gives False, not a fault (only the older generation's credentials
+    ' A wrong password gives False, not a fault (only the older generation's credentials
     ' reach the server over plain http).
     <Fact>
     Public Sub LoginWithAWrongPasswordIsFalse()
         Assert.Equal("false", Soap("QUARIRIALogin", "7", "", "wrong").Value)
     End Sub
 
-    ' J17, the proxy's public copy: a missing key gives the default without storing it; Save and a
+    ' The proxy's public copy: a missing key gives the default without storing it; Save and a
     ' new instance bring the values back.
     <Fact>
     Public Sub SettingsDicRoundTrip()

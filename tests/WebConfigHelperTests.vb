@@ -5,7 +5,7 @@ Imports Xunit
 Public Class WebConfigHelperTests
     Private Shared ReadOnly Exe As String = Path.Combine(AppContext.BaseDirectory, "WebConfigHelper.exe")
 
-    ' J6: the arguments name the application and SQL server; with no IIS here the path lookup
+    ' The arguments name the application and SQL server; with no IIS here the path lookup
     ' gives up after its polls and the form ends in its own message, then closes.
     <Fact>
     Public Sub LoadWithoutIISEndsInTheCodesMessage()

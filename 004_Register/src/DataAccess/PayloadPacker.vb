@@ -23,7 +23,7 @@ Module PayloadPacker
             If (counter = 0) Then
                 Array.Copy(byteItem, xreturn, byteItem.Length)
                 xreturn(24) = listOfArrays.Length
-                Array.Copy(a.A(CType(totalSize, UInt64), 2, True), 0, xreturn, 8, 2)
+                Array.Copy(RegistryAndBytes.ToBytes(CType(totalSize, UInt64), 2, True), 0, xreturn, 8, 2)
                 xTracker += byteItem.Length
             Else
                 byteItem(BufferSize + 1) = CType(counter << 4, Byte)

@@ -51,7 +51,7 @@ Public Class AppSettings
         Dim bf As New BinaryFormatter
         Dim tempHash As New Hashtable
 
-        DataAccess.a.A(tempHash, RegHive, LocalizedStrings.Bh() & _SubKey & LocalizedStrings.t() & AppName, DataAccess.a.de.Read)
+        DataAccess.RegistryAndBytes.TransferValues(tempHash, RegHive, LocalizedStrings.Bh() & _SubKey & LocalizedStrings.t() & AppName, DataAccess.RegistryAndBytes.RegistryDirection.Read)
 
         For Each tmpKey In tempHash.Keys
             If (Exclusion = False AndAlso SettingsToRead.Contains(tmpKey)) OrElse
@@ -73,7 +73,7 @@ Public Class AppSettings
         Dim memStream As MemoryStream
         Dim bf As New BinaryFormatter
 
-        DataAccess.a.A(localAppSettings, RegHive, LocalizedStrings.Bh() & _SubKey & LocalizedStrings.t() & AppName, DataAccess.a.de.Read)
+        DataAccess.RegistryAndBytes.TransferValues(localAppSettings, RegHive, LocalizedStrings.Bh() & _SubKey & LocalizedStrings.t() & AppName, DataAccess.RegistryAndBytes.RegistryDirection.Read)
         Dim TempHash As Hashtable
 
         TempHash = localAppSettings.Clone()
@@ -107,7 +107,7 @@ Public Class AppSettings
         Next
 
 
-        DataAccess.a.A(TempHash, RegHive, LocalizedStrings.Bh() & _SubKey & LocalizedStrings.t() & AppName, DataAccess.a.de.Write)
+        DataAccess.RegistryAndBytes.TransferValues(TempHash, RegHive, LocalizedStrings.Bh() & _SubKey & LocalizedStrings.t() & AppName, DataAccess.RegistryAndBytes.RegistryDirection.Write)
 
     End Sub
     ''' <summary>

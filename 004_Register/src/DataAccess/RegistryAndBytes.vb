@@ -1,8 +1,8 @@
 Imports Microsoft.Win32
 
 Namespace DataAccess
-Module a
-    Public Enum de
+Module RegistryAndBytes
+    Public Enum RegistryDirection
         Read
         Write
     End Enum
@@ -11,9 +11,9 @@ Module a
     ''' Reads every value under the registry key into the table, or writes every entry of the table
     ''' that is not Nothing as a value under the key (creating it).
     ''' </summary>
-    Public Sub A(ByVal Values As Hashtable, ByVal Hive As RegistryHive, ByVal Key As String, ByVal Mode As de)
+    Public Sub TransferValues(ByVal Values As Hashtable, ByVal Hive As RegistryHive, ByVal Key As String, ByVal Mode As RegistryDirection)
         Using BaseKey As RegistryKey = RegistryKey.OpenBaseKey(Hive, RegistryView.Default)
-            If Mode = de.Write Then
+            If Mode = RegistryDirection.Write Then
                 Using SubKey As RegistryKey = BaseKey.CreateSubKey(Key)
                     For Each Name In Values.Keys
                         If Values(Name) IsNot Nothing Then SubKey.SetValue(Name, Values(Name))
@@ -33,7 +33,7 @@ Module a
     ''' <summary>
     ''' The low ByteCount bytes of Value, most significant first when BigEndian is True.
     ''' </summary>
-    Public Function A(ByVal Value As UInt64, ByVal ByteCount As Integer, ByVal BigEndian As Boolean) As Byte()
+    Public Function ToBytes(ByVal Value As UInt64, ByVal ByteCount As Integer, ByVal BigEndian As Boolean) As Byte()
         Dim Result(ByteCount - 1) As Byte
         For i = 0 To ByteCount - 1
             Result(If(BigEndian, ByteCount - 1 - i, i)) = CByte((Value >> (8 * i)) And &HFFUL)

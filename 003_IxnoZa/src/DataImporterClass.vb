@@ -122,9 +122,9 @@ Public Class DataImporterClass
     Public DataImportsLock As New Object
     Public Pause As Boolean
     Public Sub New()
-        ' Status 36 (The_access_code_already_exists) on AddAccessRight is treated as success.
+        ' The_access_code_already_exists on AddAccessRight is treated as success.
         ' Further entries per request type go in this dictionary.
-        ErrorRecordStatusesToIgnore(RecordRequests.AddAccessRight) = New List(Of Integer) From {36}
+        ErrorRecordStatusesToIgnore(RecordRequests.AddAccessRight) = New List(Of Integer) From {RecordStatuses.The_access_code_already_exists}
     End Sub
     Public Sub StartWorker()
         ThreadPool.QueueUserWorkItem(AddressOf Worker)
@@ -300,11 +300,11 @@ Public Class DataImporterClass
     ''' object.
     ''' </summary>
     Public Sub ClearImports(All As Boolean, Manual As Boolean, Past As Boolean)
-        Dim x As New ClearImportsParameters
-        x.All = All
-        x.Manual = Manual
-        x.Past = Past
-        ThreadPool.QueueUserWorkItem(AddressOf ClearImportsThread, x)
+        Dim Parameters As New ClearImportsParameters
+        Parameters.All = All
+        Parameters.Manual = Manual
+        Parameters.Past = Past
+        ThreadPool.QueueUserWorkItem(AddressOf ClearImportsThread, Parameters)
     End Sub
     Public Sub ClearImportsThread(ClearImportsParameters As ClearImportsParameters)
         ' Without a server nothing is cleared, not even in memory, and LastClearSuccessfulDate is
@@ -312,8 +312,8 @@ Public Class DataImporterClass
         If Server = "" Then Exit Sub
 
         Pause = True
-        Dim CardIDs As New StringBuilder
-        Dim VisitorCardIDs As New StringBuilder
+        Dim RecordCounts As New StringBuilder
+        Dim VisitorRecordCounts As New StringBuilder
 
         SyncLock DataImportsLock
 
@@ -334,14 +334,13 @@ Public Class DataImporterClass
                     RaiseEvent Changed(DataImports(n))
 
                     If DataImports(n).Visitor Then
-                        If VisitorCardIDs.Length <> 0 Then VisitorCardIDs.Append(",")
-                        ' These lists hold RecordCount values from the import tables, not card
-                        ' IDs. They are kept apart because visitor rows live in the
-                        ' Visitor-prefixed tables.
-                        VisitorCardIDs.Append(DataImports(n).RecordCount)
+                        If VisitorRecordCounts.Length <> 0 Then VisitorRecordCounts.Append(",")
+                        ' Visitor RecordCount values are kept in their own list because visitor
+                        ' rows live in the Visitor-prefixed tables.
+                        VisitorRecordCounts.Append(DataImports(n).RecordCount)
                     Else
-                        If CardIDs.Length <> 0 Then CardIDs.Append(",")
-                        CardIDs.Append(DataImports(n).RecordCount)
+                        If RecordCounts.Length <> 0 Then RecordCounts.Append(",")
+                        RecordCounts.Append(DataImports(n).RecordCount)
                     End If
                     DataImports.RemoveAt(n)
                 End If
@@ -384,20 +383,20 @@ Public Class DataImporterClass
 
                     Log_("Cleared past imports from database")
                 Else
-                    If CardIDs.Length <> 0 OrElse
-                            VisitorCardIDs.Length <> 0 Then
+                    If RecordCounts.Length <> 0 OrElse
+                            VisitorRecordCounts.Length <> 0 Then
 
                         cn.Open()
 
-                        If CardIDs.Length <> 0 Then
+                        If RecordCounts.Length <> 0 Then
                             For Each TableName In TableNames
-                                DC.CommandText = "delete from " + TableName + " where RecordCount in (" + CardIDs.ToString + ")"
+                                DC.CommandText = "delete from " + TableName + " where RecordCount in (" + RecordCounts.ToString + ")"
                                 DC.ExecuteNonQuery()
                             Next
                         End If
-                        If VisitorCardIDs.Length <> 0 Then
+                        If VisitorRecordCounts.Length <> 0 Then
                             For Each TableName In TableNames
-                                DC.CommandText = "delete from Visitor" + TableName + " where RecordCount in (" + VisitorCardIDs.ToString + ")"
+                                DC.CommandText = "delete from Visitor" + TableName + " where RecordCount in (" + VisitorRecordCounts.ToString + ")"
                                 DC.ExecuteNonQuery()
                             Next
                         End If
@@ -533,21 +532,21 @@ Public Class DataImporterClass
     ''' </summary>
     Private Sub FillInMandatoryPDF(Import As DataImport)
 
-        Dim l As New List(Of String)
+        Dim MandatoryFields As New List(Of String)
         If Import.Visitor Then
             If MandatoryVisitorPDF.ContainsKey(Import.CompanyID) Then
-                l = MandatoryVisitorPDF(Import.CompanyID)
+                MandatoryFields = MandatoryVisitorPDF(Import.CompanyID)
             ElseIf MandatoryVisitorPDF.Count AndAlso MandatoryVisitorPDF.ContainsKey(CompanyIDs(0)) Then
-                l = MandatoryVisitorPDF(CompanyIDs(0))
+                MandatoryFields = MandatoryVisitorPDF(CompanyIDs(0))
             End If
         Else
             If MandatoryCardHolderPDF.ContainsKey(Import.CompanyID) Then
-                l = MandatoryCardHolderPDF(Import.CompanyID)
+                MandatoryFields = MandatoryCardHolderPDF(Import.CompanyID)
             ElseIf MandatoryCardHolderPDF.Count AndAlso MandatoryCardHolderPDF.ContainsKey(CompanyIDs(0)) Then
-                l = MandatoryCardHolderPDF(CompanyIDs(0))
+                MandatoryFields = MandatoryCardHolderPDF(CompanyIDs(0))
             End If
         End If
-        For Each PDF In l
+        For Each PDF In MandatoryFields
             If Not Import.ExistingPDF.ContainsKey(PDF) OrElse Import.ExistingPDF(PDF) = "" Then
                 If Not Import.Fields.ContainsKey(PDF) OrElse Import.Fields(PDF) = "" Then Import.Fields(PDF) = " "
             End If
@@ -671,7 +670,7 @@ Public Class DataImporterClass
         Dim NotesText As String
         Dim NotesFound As Boolean
         Dim line As String
-        Dim FingerprintLength As String
+        Dim FingerprintSqlValue As String
         Dim Stalled As Boolean
         Dim DummyImport As DataImport = CreateImport()
 
@@ -847,7 +846,7 @@ Public Class DataImporterClass
                                 End If
 
                                 Select Case Import.RecordStatus
-                                    Case 0
+                                    Case RecordStatuses.The_record_has_not_been_imported_yet
                                         'import still in pending state
                                     Case RecordStatuses.The_record_has_been_successfully_imported
                                         ' A successful Delete has no card left to look up, so it
@@ -1065,14 +1064,14 @@ SkipNotes:
                                         DCMultimax.ExecuteNonQuery()
                                     End If
                                     If Import.CardFingerprint.fingerPrints Is Nothing OrElse Import.CardFingerprint.fingerPrints.Length = 0 Then
-                                        FingerprintLength = FingerprintNullValue
+                                        FingerprintSqlValue = FingerprintNullValue
                                         Log_("Fingerprints too large. Setting to null", Import)
                                     Else
-                                        FingerprintLength = "0x" & GetHexString(Import.CardFingerprint.fingerPrints, -1, False)
+                                        FingerprintSqlValue = "0x" & GetHexString(Import.CardFingerprint.fingerPrints, -1, False)
                                     End If
                                     ' enterDate uses the ISO 8601 form with T, which SQL Server
                                     ' reads the same under any language or date-format setting.
-                                    DCMultimax.CommandText = "insert into Card (status, cardType, cardIdentifier, fingerPrints, enterDate, CardHolderId) values (1, " & Import.CardFingerprint.cardType & ", '" & EscapeSQL(Import.CardFingerprint.cardIdentifier) & "', " & FingerprintLength & ", '" & Import.CardFingerprint.enterDate.ToString("yyyy-MM-ddTHH:mm:ss") & "', " & Import.CardInfoID & ")"
+                                    DCMultimax.CommandText = "insert into Card (status, cardType, cardIdentifier, fingerPrints, enterDate, CardHolderId) values (1, " & Import.CardFingerprint.cardType & ", '" & EscapeSQL(Import.CardFingerprint.cardIdentifier) & "', " & FingerprintSqlValue & ", '" & Import.CardFingerprint.enterDate.ToString("yyyy-MM-ddTHH:mm:ss") & "', " & Import.CardInfoID & ")"
                                     DCMultimax.ExecuteNonQuery()
                                     Import.LastActivityDate = Now
                                 End If
@@ -1397,7 +1396,7 @@ SkipNotes:
                     ' A card row is added only when none was matched and CardNumber was given; a
                     ' holder alone is not enough.
                     If Import.CardInfoID = 0 AndAlso Import.Fields.ContainsKey("CardNumber") Then
-                        If Not Import.Fields.ContainsKey("PIN") Then Import.Fields("PIN") = "18467004"
+                        If Not Import.Fields.ContainsKey("PIN") Then Import.Fields("PIN") = DefaultPIN
                         NewCardInfo = True
                         DCMultimax.CommandText = "insert into CardInfoTable (PrimaryCard, ExpirationDateTime, CardUsageRemaining" + vbCrLf +
                         ",CardID, CardNumber,CustomerCodeNumber, CardIssueLevel" + vbCrLf +
@@ -2059,7 +2058,7 @@ SkipNotes:
         If Import.Face Is Nothing AndAlso Import.Signature Is Nothing Then
             sb.AppendLine(",RecordStatus")
         End If
-        Dim RecordStatus As Integer = 1
+        Dim ImportNow As Integer = 1
         For Each kvp In Import.Fields
             ' Brackets, with ] doubled, make any key a valid identifier, but each key must still
             ' be a column of the import table or the insert fails.
@@ -2071,7 +2070,7 @@ SkipNotes:
 
         ' Columns and values go by position. This value fills ImportNow, the second column, so
         ' values must stay in the same order as the column list above.
-        sb.AppendLine("," & RecordStatus)
+        sb.AppendLine("," & ImportNow)
         sb.AppendLine("," & CInt(Import.RecordRequest))
 
         If Import.Face Is Nothing AndAlso Import.Signature Is Nothing Then
@@ -2105,7 +2104,7 @@ Optional BatchSupport As Boolean = Nothing)
 
         Try
             Dim dr As SqlDataReader
-            Dim FoundOne As DateTime = Now
+            Dim StartTime As DateTime = Now
             Do
 
                 Threading.Thread.Sleep(500)
@@ -2126,7 +2125,7 @@ Optional BatchSupport As Boolean = Nothing)
                     RecordFound = True
 
                     Count += 1
-                    If dr("RecordStatus") <> 0 Then CountNon0 += 1
+                    If dr("RecordStatus") <> RecordStatuses.The_record_has_not_been_imported_yet Then CountNon0 += 1
                     lookup(dr("RecordCount")) = dr("RecordStatus")
                     statusmessages(dr("RecordStatus")) = dr("Message")
 
@@ -2136,7 +2135,7 @@ Optional BatchSupport As Boolean = Nothing)
                 ' decides the status, and the loop ends only when no row is still at 0.
                 If BatchSupport Then
                     For Each kvp In lookup
-                        If kvp.Value <> 1 Then
+                        If kvp.Value <> RecordStatuses.The_record_has_been_successfully_imported Then
                             Import.RecordStatus = kvp.Value
                             Import.RecordStatusMessage = statusmessages(Import.RecordStatus)
                             Exit For
@@ -2158,8 +2157,8 @@ Optional BatchSupport As Boolean = Nothing)
                 Select Case Import.RecordStatus
                     ' -1 (not yet set) and 0 (pending) keep polling; the timeout counts from when this
                     ' method started.
-                    Case -1, 0
-                        If DateDiff(DateInterval.Second, FoundOne, Now) > Timeout_ Then
+                    Case -1, RecordStatuses.The_record_has_not_been_imported_yet
+                        If DateDiff(DateInterval.Second, StartTime, Now) > Timeout_ Then
                             Throw New Exception(Import.RecordStatusMessage & " (timeout)")
                         End If
 
@@ -2188,14 +2187,14 @@ Optional BatchSupport As Boolean = Nothing)
         End Try
     End Sub
     Public Sub WaitForCardID(Import As DataImport, Optional CallGetCardID As Boolean = False, Optional DCMultimax As SqlCommand = Nothing, Optional Timeout As Integer = 30)
-        Dim FoundOne As DateTime = Now
+        Dim StartTime As DateTime = Now
 
         ' Without CallGetCardID this only waits for another thread, such as the worker, to fill
         ' CardID. Unlike WaitForImport, it throws on timeout.
         Do While Import.CardID = 0
             If CallGetCardID Then GetCardID(Import, DCMultimax)
             If Import.CardID = 0 Then Threading.Thread.Sleep(500)
-            If DateDiff(DateInterval.Second, FoundOne, Now) > Timeout Then
+            If DateDiff(DateInterval.Second, StartTime, Now) > Timeout Then
                 Throw New Exception("Timeout getting CardID")
             End If
         Loop

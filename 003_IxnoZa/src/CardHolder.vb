@@ -98,7 +98,7 @@ Public Class CardHolder : Inherits WebControls.WebControl
         If Me.IndividualForcedInactive Then
             Inactive = True
         End If
-        If ResponseMnemonic = 0 Then
+        If ResponseMnemonic = ResponseMnemonics.Unknown Then
             Me.ResponseMnemonic = AMAGAddon2.GetCardStatus(Me.IndividualForcedInactive, Me.Inactive, Me.StopBadge, Me.Lost, InactiveDateTime, ActiveDateTime)
         End If
 
@@ -178,7 +178,7 @@ Public Class CardHolder : Inherits WebControls.WebControl
 
         'Card Watch
         If CardWatch Then
-            output.Write(GetFieldCss("Card Watch", "Yes"))
+            output.Write(FormatInlineField("Card Watch", "Yes"))
             output.Write("<br/>")
         End If
 
@@ -311,7 +311,7 @@ Public Class CardHolder : Inherits WebControls.WebControl
     ''' <summary>
     ''' Inline form of AddRow. It starts with a line break and puts ": " after the name.
     ''' </summary>
-    Private Function GetFieldCss(FieldName As String, FieldValue As String, Optional ByVal Style As String = "") As String
+    Private Function FormatInlineField(FieldName As String, FieldValue As String, Optional ByVal Style As String = "") As String
 
         Dim ToReturn As New Text.StringBuilder
         If FieldValue IsNot Nothing AndAlso FieldValue.Trim <> "" Then

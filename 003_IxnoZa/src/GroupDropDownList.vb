@@ -4,28 +4,28 @@ Public Class GroupDropDownList : Inherits DropDownList
 
     Protected Overrides Sub RenderContents(ByVal writer As System.Web.UI.HtmlTextWriter)
         If Me.Items.Count > 0 Then
-            Dim flag As Boolean = False
-            Dim flag2 As Boolean = False
+            Dim AnySelected As Boolean = False
+            Dim GroupOpen As Boolean = False
             Dim i As Integer = 0
             For i = 0 To Items.Count - 1
                 Dim item As System.Web.UI.WebControls.ListItem = Me.Items(i)
                 If item.Enabled Then
                     If item.Attributes("optgroup") IsNot Nothing Then
-                        If flag2 Then
+                        If GroupOpen Then
                             writer.WriteEndTag("optgroup")
                         End If
                         writer.WriteBeginTag("optgroup")
                         writer.WriteAttribute("label", item.Text)
                         writer.Write(System.Web.UI.HtmlTextWriter.TagRightChar)
                         writer.WriteLine()
-                        flag2 = True
+                        GroupOpen = True
                     Else
                         writer.WriteBeginTag("option")
                         If item.Selected Then
-                            If flag Then
+                            If AnySelected Then
                                 Me.VerifyMultiSelect()
                             End If
-                            flag = True
+                            AnySelected = True
                             writer.WriteAttribute("selected", "selected")
                         End If
                         writer.WriteAttribute("value", item.Value, True)
@@ -42,7 +42,7 @@ Public Class GroupDropDownList : Inherits DropDownList
                     End If
                 End If
             Next i
-            If flag2 Then
+            If GroupOpen Then
                 writer.WriteEndTag("optgroup")
             End If
         End If
@@ -55,28 +55,28 @@ Public Class GroupListBox : Inherits ListBox
 
     Protected Overrides Sub RenderContents(ByVal writer As System.Web.UI.HtmlTextWriter)
         If Me.Items.Count > 0 Then
-            Dim flag As Boolean = False
-            Dim flag2 As Boolean = False
+            Dim AnySelected As Boolean = False
+            Dim GroupOpen As Boolean = False
             Dim i As Integer = 0
             For i = 0 To Items.Count - 1
                 Dim item As System.Web.UI.WebControls.ListItem = Me.Items(i)
                 If item.Enabled Then
                     If item.Attributes("optgroup") IsNot Nothing Then
-                        If flag2 Then
+                        If GroupOpen Then
                             writer.WriteEndTag("optgroup")
                         End If
                         writer.WriteBeginTag("optgroup")
                         writer.WriteAttribute("label", item.Text)
                         writer.Write(System.Web.UI.HtmlTextWriter.TagRightChar)
                         writer.WriteLine()
-                        flag2 = True
+                        GroupOpen = True
                     Else
                         writer.WriteBeginTag("option")
                         If item.Selected Then
-                            If flag Then
+                            If AnySelected Then
                                 Me.VerifyMultiSelect()
                             End If
-                            flag = True
+                            AnySelected = True
                             writer.WriteAttribute("selected", "selected")
                         End If
                         writer.WriteAttribute("value", item.Value, True)
@@ -93,7 +93,7 @@ Public Class GroupListBox : Inherits ListBox
                     End If
                 End If
             Next i
-            If flag2 Then
+            If GroupOpen Then
                 writer.WriteEndTag("optgroup")
             End If
         End If

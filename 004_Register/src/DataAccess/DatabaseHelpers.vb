@@ -73,30 +73,30 @@ Friend Module DatabaseHelpers
     End Function
 
     'Db routines
-    Public Function QueryHash(sEreId As String, sDbId As String, sSql As String) As String
+    Public Function QueryHash(sInstance As String, sDatabase As String, sSql As String) As String
         Dim sCheckSum As String
 
-        Dim con As New SqlConnection(BuildConnectionString(sEreId, sDbId))
+        Dim con As New SqlConnection(BuildConnectionString(sInstance, sDatabase))
         Dim com As New SqlCommand(da.LocalizedStrings.B(), con)
         Dim sr As SqlDataReader = Nothing
         Dim sha1 As New System.Security.Cryptography.SHA1CryptoServiceProvider
-        Dim val As New StringBuilder
+        Dim HashedText As New StringBuilder
 
         Try
             con.Open()
             com.CommandText = sSql
             sr = com.ExecuteReader
             ' Sized once from the reader's field count and refilled by GetValues for every row.
-            Dim str(0 To sr.FieldCount - 1) As Object
+            Dim RowValues(0 To sr.FieldCount - 1) As Object
             Dim i As Integer
             Dim bytes() As Byte
             Do While sr.Read
-                sr.GetValues(str)
-                For i = 0 To str.Length - 1 Step 1
+                sr.GetValues(RowValues)
+                For i = 0 To RowValues.Length - 1 Step 1
                     ' Nulls are skipped and rows are not delimited, so the hash depends only on
                     ' the sequence of non-null values, not on where rows or columns split.
-                    If Not TypeOf str(i) Is DBNull Then
-                        val.AppendLine(str(i))
+                    If Not TypeOf RowValues(i) Is DBNull Then
+                        HashedText.AppendLine(RowValues(i))
                     End If
                 Next
             Loop
@@ -104,7 +104,7 @@ Friend Module DatabaseHelpers
             con.Close()
             ' ASCII encoding turns characters outside its range into question marks, so texts that
             ' differ only in such characters hash the same.
-            bytes = sha1.ComputeHash(System.Text.Encoding.ASCII.GetBytes(val.ToString))
+            bytes = sha1.ComputeHash(System.Text.Encoding.ASCII.GetBytes(HashedText.ToString))
             sCheckSum = Common.GetHexString(bytes, -1, False)
         Catch ex As Exception
             If sr IsNot Nothing Then sr.Close()
@@ -131,28 +131,28 @@ Friend Module DatabaseHelpers
     Public Function BuildConnectionString(ByVal strInstance As String, _
                                 ByVal strDatabase As String, _
                                 Optional ByVal bAsync As Boolean = False, _
-                                Optional ByVal bIsIntegrated As Boolean = False, _
+                                Optional ByVal bSqlAuth As Boolean = False, _
                                 Optional ByVal strUser As String = "", _
                                 Optional ByVal strPwd As String = "", _
                                 Optional ByVal iTimeOut As Integer = 15, _
-                                Optional ByVal bForce17 As Boolean = False) As String
+                                Optional ByVal bUseAppLogin As Boolean = False) As String
         Dim sqlCS As SqlConnectionStringBuilder = New SqlConnectionStringBuilder()
 
         If strInstance = da.LocalizedStrings.B() Then strInstance = da.LocalizedStrings.aj()
         sqlCS.DataSource = strInstance
         sqlCS.InitialCatalog = strDatabase
 
-        ' bForce17 overrides whatever login the caller passed and forces the credential branch
+        ' bUseAppLogin overrides whatever login the caller passed and forces the credential branch
         ' below.
-        If bForce17 Then
-            bIsIntegrated = True
+        If bUseAppLogin Then
+            bSqlAuth = True
             strUser = da.LocalizedStrings.aK()
             strPwd = da.LocalizedStrings.ak()
         End If
 
-        ' A true bIsIntegrated sends user ID and password. A false one uses Windows integrated
+        ' A true bSqlAuth sends user ID and password. A false one uses Windows integrated
         ' security.
-        If bIsIntegrated = True Then
+        If bSqlAuth = True Then
             sqlCS.IntegratedSecurity = False
             sqlCS.UserID() = strUser
             sqlCS.Password() = strPwd
@@ -284,20 +284,20 @@ Friend Module DatabaseHelpers
         ' and its length is passed as the capacity.
         Dim InstanceName As String = New String(Chr(0), 1024)
         Dim ServerName As String = da.LocalizedStrings.av()
-        Dim ch1 As IntPtr
-        Dim ch2 As IntPtr
-        Dim ch3 As Integer
+        Dim hEnv As IntPtr
+        Dim hDbc As IntPtr
+        Dim outLength As Integer
 
         Cursor.Current = Cursors.WaitCursor
-        SQLAllocEnv(ch1)
-        SQLAllocConnect(ch1, ch2)
-        SQLBrowseConnect(ch2, ServerName, Len(ServerName), InstanceName, Len(InstanceName), ch3)
+        SQLAllocEnv(hEnv)
+        SQLAllocConnect(hEnv, hDbc)
+        SQLBrowseConnect(hDbc, ServerName, Len(ServerName), InstanceName, Len(InstanceName), outLength)
 
         ' Handles are released in reverse order of allocation, the connection before the
         ' environment.
-        SQLDisconnect(ch2)
-        SQLFreeConnect(ch2)
-        SQLFreeEnv(ch1)
+        SQLDisconnect(hDbc)
+        SQLFreeConnect(hDbc)
+        SQLFreeEnv(hEnv)
         Cursor.Current = Cursors.Arrow
 
         ' Group 1 of aW() holds the comma-separated list.
@@ -374,12 +374,12 @@ Friend Module DatabaseHelpers
     Public Function ToGuid(ByVal value As Object) As Guid
         Try
             If value Is Nothing OrElse TypeOf (value) Is DBNull Then
-                Return CType(Guid.Empty, Guid)
+                Return Guid.Empty
             Else
                 Return CType(value, Guid)
             End If
         Catch
-            Return CType(Guid.Empty, Guid)
+            Return Guid.Empty
         End Try
     End Function
     Public Function ToIntSafe(ByVal value As Object) As Integer
@@ -392,12 +392,12 @@ Friend Module DatabaseHelpers
     Public Function ToLongSafe(ByVal value As Object) As Long
         Try
             If TypeOf (value) Is DBNull OrElse value Is Nothing OrElse IsNumericText(CStr(value)) = False Then
-                Return CType(0, Long)
+                Return 0
             Else
                 Return CType(value, Long)
             End If
         Catch ex As Exception
-            Return CType(0, Long)
+            Return 0
         End Try
     End Function
     ''' <summary>
@@ -407,12 +407,12 @@ Friend Module DatabaseHelpers
     Public Function ToIntChecked(ByVal value As Object) As Integer
         Try
             If TypeOf (value) Is DBNull OrElse value Is Nothing OrElse IsNumericText(CStr(value)) = False Then
-                Return CType(0, Integer)
+                Return 0
             Else
                 Return CType(value, Integer)
             End If
         Catch ex As Exception
-            Return CType(0, Integer)
+            Return 0
         End Try
     End Function
     ''' <summary>
@@ -454,12 +454,12 @@ Friend Module DatabaseHelpers
     Public Function ToDoubleSafe(ByVal value As Object) As Double
         Try
             If TypeOf (value) Is DBNull OrElse value Is Nothing Then
-                Return CDbl(0)
+                Return 0
             Else
                 Return CType(value, Double)
             End If
         Catch ex As Exception
-            Return CDbl(0)
+            Return 0
         End Try
     End Function
     Public Function ToDateSafe(ByVal value As Object, _
@@ -479,17 +479,17 @@ Friend Module DatabaseHelpers
         Try
 
             If TypeOf (value) Is DBNull OrElse value Is Nothing Then
-                Return CType(CDate(strDefaultValue), Date)
+                Return CDate(strDefaultValue)
             Else
                 If strFormatToParse Is Nothing Then
                     Return CType(value, Date)
                 Else
-                    Return CType(DateTime.ParseExact(CType(value, String), strFormatToParse, Common.CultureUS), Date)
+                    Return DateTime.ParseExact(CType(value, String), strFormatToParse, Common.CultureUS)
                 End If
             End If
 
         Catch ex As Exception
-            Return CType(CDate(strDefaultValue), Date)
+            Return CDate(strDefaultValue)
         End Try
 
     End Function
@@ -501,7 +501,7 @@ Friend Module DatabaseHelpers
             Return Nothing
         Else
             sData = sData.Replace(CStr(da.LocalizedStrings.b()), da.LocalizedStrings.aY())
-            Return CStr(sData)
+            Return sData
         End If
     End Function
     ''' <summary>

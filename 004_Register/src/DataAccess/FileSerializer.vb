@@ -8,19 +8,19 @@ Module FileSerializer
     ''' <summary>
     ''' Save Dictionary(Of String, String) to an xml file
     ''' </summary>
-    ''' <param name="organice">Items to serialize</param>
+    ''' <param name="items">Items to serialize</param>
     ''' <param name="strFilename">Filename</param>
-    Public Sub SaveDictionaryToXmlFile(ByVal organice As Dictionary(Of String, String), ByVal strFilename As String)
-        Dim xxml As New Xml.XmlDocument
-        xxml.LoadXml(da.LocalizedStrings.Bk())
+    Public Sub SaveDictionaryToXmlFile(ByVal items As Dictionary(Of String, String), ByVal strFilename As String)
+        Dim doc As New Xml.XmlDocument
+        doc.LoadXml(da.LocalizedStrings.Bk())
         Dim element As Xml.XmlElement
         Dim strKey As String
-        For Each strKey In organice.Keys
-            element = xxml.CreateElement(strKey)
-            element.InnerText = organice(strKey)
-            xxml.DocumentElement.AppendChild(element)
+        For Each strKey In items.Keys
+            element = doc.CreateElement(strKey)
+            element.InnerText = items(strKey)
+            doc.DocumentElement.AppendChild(element)
         Next
-        xxml.Save(strFilename)
+        doc.Save(strFilename)
     End Sub
     ''' <summary>
     ''' Load a Dictionary(Of String, String) from an xml file
@@ -28,26 +28,26 @@ Module FileSerializer
     ''' <param name="xmlToProcess">Filename to read</param>
     ''' <returns>New dictionary</returns>
     Public Function LoadDictionaryFromFile(ByVal xmlToProcess As String) As Dictionary(Of String, String)
-        Dim xxml As New Xml.XmlDocument
+        Dim doc As New Xml.XmlDocument
         Dim node As Xml.XmlElement
-        Dim organice As New Dictionary(Of String, String)
-        xxml.XmlResolver = Nothing
-        xxml.Load(xmlToProcess)
-        For Each node In xxml.DocumentElement.ChildNodes
-            organice(node.Name) = node.InnerText
+        Dim items As New Dictionary(Of String, String)
+        doc.XmlResolver = Nothing
+        doc.Load(xmlToProcess)
+        For Each node In doc.DocumentElement.ChildNodes
+            items(node.Name) = node.InnerText
         Next
-        Return organice
+        Return items
     End Function
     ''' <summary>
     ''' Serialize a Dictionary(Of String, String) to an xml string
     ''' </summary>
-    ''' <param name="organice">Items to serialize</param>
+    ''' <param name="items">Items to serialize</param>
     ''' <returns>xml string</returns>
-    Public Function DictionaryToXmlString(ByVal organice As Dictionary(Of String, String)) As String
-        Dim xxml As Xml.XmlDocument = XmlHelper.ToXmlDocument(organice)
+    Public Function DictionaryToXmlString(ByVal items As Dictionary(Of String, String)) As String
+        Dim doc As Xml.XmlDocument = XmlHelper.ToXmlDocument(items)
         Dim stringWriter As New StringWriter
         Dim xmlWriter As New Xml.XmlTextWriter(stringWriter)
-        xxml.WriteTo(xmlWriter)
+        doc.WriteTo(xmlWriter)
         xmlWriter.Close()
         Dim xmlString As String = stringWriter.ToString()
         stringWriter.Close()
@@ -59,18 +59,18 @@ Module FileSerializer
     ''' <param name="xmlDocument">xml string</param>
     ''' <returns>New dictionary</returns>
     Public Function ParseDictionaryFromXml(ByVal xmlDocument As String) As Generic.Dictionary(Of String, String)
-        Dim xxml As New Xml.XmlDocument
+        Dim doc As New Xml.XmlDocument
         Dim node As Xml.XmlElement
-        Dim organice As New Generic.Dictionary(Of String, String)
-        xxml.XmlResolver = Nothing
+        Dim items As New Generic.Dictionary(Of String, String)
+        doc.XmlResolver = Nothing
         Using xmlSReader As New IO.StringReader(xmlDocument)
-            xxml.Load(xmlSReader)
+            doc.Load(xmlSReader)
             xmlSReader.Close()
         End Using
-        For Each node In xxml.DocumentElement.ChildNodes
-            organice(node.Name) = node.InnerText
+        For Each node In doc.DocumentElement.ChildNodes
+            items(node.Name) = node.InnerText
         Next
-        Return organice
+        Return items
     End Function
     ''' <summary>
     ''' Serialize the given object to the filename specified

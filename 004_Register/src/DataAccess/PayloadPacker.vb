@@ -7,12 +7,12 @@ Module PayloadPacker
     ''' <returns></returns>
     Public Function PackRecords(ByVal listOfArrays As Byte()()) As Byte()
         Dim totalSize As Integer
-        Dim BufferSize As Integer = 26
+        Dim HeaderSize As Integer = 26
 
         For Each byteItem As Byte() In listOfArrays
-            totalSize += byteItem.Length - BufferSize
+            totalSize += byteItem.Length - HeaderSize
         Next
-        totalSize += BufferSize
+        totalSize += HeaderSize
         Dim xreturn(totalSize - 1) As Byte
 
 
@@ -26,9 +26,9 @@ Module PayloadPacker
                 Array.Copy(RegistryAndBytes.ToBytes(CType(totalSize, UInt64), 2, True), 0, xreturn, 8, 2)
                 xTracker += byteItem.Length
             Else
-                byteItem(BufferSize + 1) = CType(counter << 4, Byte)
-                Array.Copy(byteItem, BufferSize, xreturn, xTracker, byteItem.Length - BufferSize)
-                xTracker += byteItem.Length - BufferSize
+                byteItem(HeaderSize + 1) = CType(counter << 4, Byte)
+                Array.Copy(byteItem, HeaderSize, xreturn, xTracker, byteItem.Length - HeaderSize)
+                xTracker += byteItem.Length - HeaderSize
             End If
             counter += 1
         Next

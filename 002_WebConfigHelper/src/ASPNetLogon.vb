@@ -28,7 +28,7 @@ Public Class ASPNetLogon
     Private FrameworkVersion As String = "v4.0"
     Private AppPath As String = ""
 
-    Private Sub TestSMSServer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ASPNetLogon_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
 
         Dim user As String
@@ -569,16 +569,16 @@ Public Class ASPNetLogon
 
             ' The v4 temporary folder is tried first, then v2. The write test is skipped when
             ' neither exists.
-            Dim WebApp As String = Path.Combine(Environment.GetEnvironmentVariable("windir"), "Microsoft.NET\Framework\v4.0.30319\Temporary ASP.NET Files")
-            If Not Directory.Exists(WebApp) Then
-                WebApp = Path.Combine(Environment.GetEnvironmentVariable("windir"), "Microsoft.NET\Framework\v2.0.50727\Temporary ASP.NET Files")
+            Dim AspNetTempDir As String = Path.Combine(Environment.GetEnvironmentVariable("windir"), "Microsoft.NET\Framework\v4.0.30319\Temporary ASP.NET Files")
+            If Not Directory.Exists(AspNetTempDir) Then
+                AspNetTempDir = Path.Combine(Environment.GetEnvironmentVariable("windir"), "Microsoft.NET\Framework\v2.0.50727\Temporary ASP.NET Files")
             End If
 
-            If Directory.Exists(WebApp) Then
+            If Directory.Exists(AspNetTempDir) Then
                 msg.AppendLine()
-                msg.Append("Write access to " & WebApp & "...")
+                msg.Append("Write access to " & AspNetTempDir & "...")
                 ' A GUID name keeps the probe file from clashing with an existing file.
-                Dim testfilepath As String = Path.Combine(WebApp, Guid.NewGuid().ToString)
+                Dim testfilepath As String = Path.Combine(AspNetTempDir, Guid.NewGuid().ToString)
                 Dim fs As New FileStream(testfilepath, FileMode.Create)
                 fs.Close()
                 File.Delete(testfilepath)
@@ -606,7 +606,7 @@ Public Class ASPNetLogon
     ''' <summary>
     ''' One handler serves all three radios, so the enabled state follows whichever is checked.
     ''' </summary>
-    Private Sub LocalSystemRadio_CheckedChanged(sender As Object, e As EventArgs) Handles BuiltinRadio.CheckedChanged, DefaultAppPoolRadio.CheckedChanged, UserRadio.CheckedChanged
+    Private Sub AccountRadio_CheckedChanged(sender As Object, e As EventArgs) Handles BuiltinRadio.CheckedChanged, DefaultAppPoolRadio.CheckedChanged, UserRadio.CheckedChanged
         WindowsUserLabel.Enabled = UserRadio.Checked
         WindowsUserTextBox.Enabled = UserRadio.Checked
         WindowsPasswordTextBox.Enabled = UserRadio.Checked

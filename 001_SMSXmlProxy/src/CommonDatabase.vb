@@ -339,28 +339,28 @@ Module CommonDatabase
 
         Dim henv, hdbc As IntPtr
         Dim outLength As Integer
-        Dim s, x As String
+        Dim BrowseReply, BrowseRequest As String
 
         ' The browse reply is written into this 1024-character buffer, so a longer server list is
         ' cut off.
-        s = New String(vbNullChar, 1024)
-        x = "DRIVER=SQL Server"
+        BrowseReply = New String(vbNullChar, 1024)
+        BrowseRequest = "DRIVER=SQL Server"
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         SQLAllocEnv(henv)
         SQLAllocConnect(henv, hdbc)
         ' With only a driver given, SQLBrowseConnect replies with the next attribute to supply,
         ' listing the servers it found as comma-separated names inside braces.
-        SQLBrowseConnect(hdbc, x, Len(x), s, Len(s), outLength)
+        SQLBrowseConnect(hdbc, BrowseRequest, Len(BrowseRequest), BrowseReply, Len(BrowseReply), outLength)
         SQLDisconnect(hdbc)
         SQLFreeConnect(hdbc)
         SQLFreeEnv(henv)
         System.Windows.Forms.Cursor.Current = Cursors.Arrow
 
         ' Keeps only the text between the braces.
-        s = New Regex(".*{(.*)}.*").Match(s).Groups(1).Value
+        BrowseReply = New Regex(".*{(.*)}.*").Match(BrowseReply).Groups(1).Value
 
-        If s <> "" Then
-            Dim servers() As String = s.Split(",")
+        If BrowseReply <> "" Then
+            Dim servers() As String = BrowseReply.Split(",")
             ' Only the first entry is checked for "(local)".
             If servers(0) = "(local)" Then
                 servers(0) = Common.RegQuickRead(RegistryHive.LocalMachine, "SYSTEM\CurrentControlSet\Control\ComputerName\ActiveComputerName", "ComputerName", "")

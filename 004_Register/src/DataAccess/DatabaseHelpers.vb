@@ -182,7 +182,6 @@ Friend Module DatabaseHelpers
 
             dt = sdr.GetSchemaTable()
 
-            conn.Close()
             sdr.Close()
         Finally
             conn.Close()

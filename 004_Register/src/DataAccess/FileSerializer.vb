@@ -104,7 +104,7 @@ Module FileSerializer
             If IO.File.Exists(filename) Then
                 stream = New FileStream(filename, FileMode.Open,
                     FileAccess.Read, FileShare.ReadWrite)
-                Dim formatter As New BinaryFormatter
+                Dim formatter As New BinaryFormatter With {.Binder = New PlainValuesBinder}
                 Dim obj As Object
                 obj = formatter.Deserialize(stream)
                 stream.Close()

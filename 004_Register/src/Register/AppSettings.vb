@@ -48,7 +48,7 @@ Public Class AppSettings
     Public Sub ReadSpecific(ByVal SettingsToRead As List(Of String), Optional Exclusion As Boolean = False)
 
         Dim memStream As MemoryStream
-        Dim bf As New BinaryFormatter
+        Dim bf As New BinaryFormatter With {.Binder = New DataAccess.PlainValuesBinder}
         Dim tempHash As New Hashtable
 
         DataAccess.RegistryAndBytes.TransferValues(tempHash, RegHive, LocalizedStrings.Bh() & _SubKey & LocalizedStrings.t() & AppName, DataAccess.RegistryAndBytes.RegistryDirection.Read)
@@ -71,7 +71,7 @@ Public Class AppSettings
     Public Sub Read()
 
         Dim memStream As MemoryStream
-        Dim bf As New BinaryFormatter
+        Dim bf As New BinaryFormatter With {.Binder = New DataAccess.PlainValuesBinder}
 
         DataAccess.RegistryAndBytes.TransferValues(localAppSettings, RegHive, LocalizedStrings.Bh() & _SubKey & LocalizedStrings.t() & AppName, DataAccess.RegistryAndBytes.RegistryDirection.Read)
         Dim TempHash As Hashtable

@@ -762,6 +762,7 @@ Public Module AMAGAddon2
                             Dim inscoms As New List(Of String)
                             Dim inscom As New StringBuilder
                             Dim instmp As New StringBuilder
+                            Dim insheader As String = ""
 
                             Dim PerformOldFormat As Boolean = True
                             If LogAMAGSMSVersion IsNot Nothing Then
@@ -785,6 +786,7 @@ Public Module AMAGAddon2
                                     If LogAMAGTxnImportTableHasCardNumber Then inscom.Append(", CardNumber")
                                     If LogAMAGTxnImportTableHasCustomerCode Then inscom.Append(", CustomerCode")
                                     inscom.Append(")")
+                                    insheader = inscom.ToString
                                 End If ' First Item
                                 ' Item is a copy of the structure, so the padding does not change
                                 ' the entry held in the queue.
@@ -820,13 +822,13 @@ Public Module AMAGAddon2
                                 instmp.Append(" UNION ALL")
 
                                 ' When the pending row would take the statement past 30000
-                                ' characters, the statement so far is closed off and the row stays
-                                ' in instmp. On the next item it goes into a fresh statement
-                                ' together with that item's row.
+                                ' characters, the statement so far is closed off and the row
+                                ' starts a fresh statement, so the last row is never left behind.
                                 If inscom.Length + instmp.Length > 30000 Then ' Max 32KB, but let's go for 30K just in case...
                                     inscom = inscom.Remove(inscom.Length - "UNION ALL".Length, "UNION ALL".Length)
                                     inscoms.Add(inscom.ToString)
-                                    inscom = New StringBuilder
+                                    inscom = New StringBuilder(insheader & instmp.ToString)
+                                    instmp = New StringBuilder
                                 Else
                                     inscom.Append(instmp.ToString)
                                     instmp = New StringBuilder

@@ -873,7 +873,7 @@ Public Module AMAGAddon2
                                 ' DeriveParameters needs the procedure name and the
                                 ' StoredProcedure type to be set already. If derivation fails,
                                 ' nothing is cached and it is tried again for the next item.
-                                If LogAMAGSMSVersion.Major >= 8 AndAlso LogAMAGSMSVersion.Minor >= 1 AndAlso
+                                If LogAMAGSMSVersion >= New Version(8, 1) AndAlso
                                     Not InsertAlarmEventQueryParameters.ContainsKey(AMAGServer) Then
                                     Try
                                         SqlClient.SqlCommandBuilder.DeriveParameters(cmd)
@@ -954,11 +954,11 @@ Public Module AMAGAddon2
                                     cmd.Parameters.AddWithValue("@ResetDateTime", Item.When)                ' DATETIME
                                     cmd.Parameters.AddWithValue("@RegionID", 0)                             '               INT
                                     cmd.Parameters.AddWithValue("@ClearedAtMachine", "")                    ' NVARCHAR(20)
-                                    If LogAMAGSMSVersion.Minor >= 1 Then
+                                    If LogAMAGSMSVersion >= New Version(8, 1) Then
                                         cmd.Parameters.AddWithValue("@MaintenanceZoneId", 0)                ' INT
                                     End If
                                 End If
-                                If LogAMAGSMSVersion.Major >= 9 AndAlso LogAMAGSMSVersion.Minor >= 3 Then
+                                If LogAMAGSMSVersion >= New Version(9, 3) Then
                                     cmd.Parameters.AddWithValue("@DateTimeOfTxnUTC", Item.When)         ' DATETIME
                                     cmd.Parameters.AddWithValue("@HasAssociations", 0)                  '               TINYINT
                                 End If

@@ -347,127 +347,130 @@ Public Module AMAGAddon2
             " Where AccessGroupName in (@@AccessGroupNames) and ReaderID = @@ReaderID"
 
         cn.Open()
+        Try
 
-        Dim Result As ResponseMnemonics
+            Dim Result As ResponseMnemonics
 
-        If CardID <> 0 Then
-            ' CardInfoID is looked up only when the caller did not supply it.
-            If CardInfoID = 0 Then
-                cm.CommandText = "select CardInfoID from CardInfoTable where CardID = " & CardID
-                CardInfoID = cm.ExecuteScalar
-            End If
-            cm.CommandText = "select InactiveDateTime, Inactive, ForcedInactive, Lost, ActiveDateTime, StopBadge, IndividualForcedInactive from CardInfoTable where CardInfoID = " & CardInfoID
-            Rdr = cm.ExecuteReader
-            If Rdr.Read Then
-                Result = GetCardStatus(Rdr("IndividualForcedInactive"), Rdr("Inactive"), Rdr("StopBadge"), Rdr("Lost"), Rdr("InactiveDateTime"), Rdr("ActiveDateTime"))
+            If CardID <> 0 Then
+                ' CardInfoID is looked up only when the caller did not supply it.
+                If CardInfoID = 0 Then
+                    cm.CommandText = "select CardInfoID from CardInfoTable where CardID = " & CardID
+                    CardInfoID = cm.ExecuteScalar
+                End If
+                cm.CommandText = "select InactiveDateTime, Inactive, ForcedInactive, Lost, ActiveDateTime, StopBadge, IndividualForcedInactive from CardInfoTable where CardInfoID = " & CardInfoID
+                Rdr = cm.ExecuteReader
+                If Rdr.Read Then
+                    Result = GetCardStatus(Rdr("IndividualForcedInactive"), Rdr("Inactive"), Rdr("StopBadge"), Rdr("Lost"), Rdr("InactiveDateTime"), Rdr("ActiveDateTime"))
+                Else
+                    Result = ResponseMnemonics.Unknown_Card
+                End If
+                ' Result can only be Inactive here after a row was read, so the reader's fields are
+                ' still available. The flag is set only when neither forced-inactive field is set, and
+                ' Result stays Inactive.
+                If Result = ResponseMnemonics.Inactive AndAlso ThreatLevel <> 0 AndAlso DeactivateAtThreatLevel <> 0 AndAlso
+                    ThreatLevel >= DeactivateAtThreatLevel AndAlso Rdr("ForcedInactive") = 0 AndAlso Rdr("IndividualForcedInactive") = 0 Then
+                    InactiveDueToThreatLevel = True
+                End If
+                Rdr.Close()
             Else
-                Result = ResponseMnemonics.Unknown_Card
+                Result = ResponseMnemonic
             End If
-            ' Result can only be Inactive here after a row was read, so the reader's fields are
-            ' still available. The flag is set only when neither forced-inactive field is set, and
-            ' Result stays Inactive.
-            If Result = ResponseMnemonics.Inactive AndAlso ThreatLevel <> 0 AndAlso DeactivateAtThreatLevel <> 0 AndAlso
-                ThreatLevel >= DeactivateAtThreatLevel AndAlso Rdr("ForcedInactive") = 0 AndAlso Rdr("IndividualForcedInactive") = 0 Then
+
+            ' A zero on either side turns this off. Example: with DeactivateAtThreatLevel 3, an active
+            ' card becomes inactive at threat level 3 or higher and stays active at 2.
+            If Result = ResponseMnemonics.Active AndAlso ThreatLevel <> 0 AndAlso DeactivateAtThreatLevel <> 0 AndAlso ThreatLevel >= DeactivateAtThreatLevel Then
+                Result = ResponseMnemonics.Inactive
                 InactiveDueToThreatLevel = True
             End If
-            Rdr.Close()
-        Else
-            Result = ResponseMnemonic
-        End If
 
-        ' A zero on either side turns this off. Example: with DeactivateAtThreatLevel 3, an active
-        ' card becomes inactive at threat level 3 or higher and stays active at 2.
-        If Result = ResponseMnemonics.Active AndAlso ThreatLevel <> 0 AndAlso DeactivateAtThreatLevel <> 0 AndAlso ThreatLevel >= DeactivateAtThreatLevel Then
-            Result = ResponseMnemonics.Inactive
-            InactiveDueToThreatLevel = True
-        End If
-
-        ' ReaderID 0 asks for card status only. With no CardID, the caller's ResponseMnemonic
-        ' stands in for the card status, so the badge check runs only when the caller passed
-        ' Active.
-        If Result = ResponseMnemonics.Active AndAlso ReaderID <> 0 Then
-            If LogicalAccessCodeNames Is Nothing Then
-                If CardID <> 0 Then
-                    cm.CommandText = CardAccessQuery
-                    cm.CommandText = cm.CommandText.Replace("@@CardID", CardID)
-                Else
-                    cm.CommandText = BadgeAccessQuery
-                    cm.CommandText = cm.CommandText.Replace("@@BadgeFormatID", BadgeFormatID)
-                End If
-            Else
-                ' An empty name list can match no access group, so the door is refused without a
-                ' query.
-                If LogicalAccessCodeNames.Count = 0 Then Return ResponseMnemonics.At_Wrong_Door
-                cm.CommandText = LogicalAccessQuery
-                Dim EscapedNames As New List(Of String)
-                For Each AccessCodeName As String In LogicalAccessCodeNames
-                    EscapedNames.Add(CommonDatabase.EscapeSQL(AccessCodeName))
-                Next
-                cm.CommandText = cm.CommandText.Replace("@@AccessGroupNames", Common.ListToString(EscapedNames, "'", ","))
-            End If
-            ' All three queries use @@ReaderID, so it is filled after the path-specific
-            ' placeholder.
-            cm.CommandText = cm.CommandText.Replace("@@ReaderID", ReaderID)
-            Rdr = cm.ExecuteReader
-            ' Only the first row is used. When several paths give this reader, only that row's
-            ' time code and validity are checked.
-            If Not Rdr.Read Then
-                Result = ResponseMnemonics.At_Wrong_Door
-            Else
-                ' Logical access rows carry no validity column, so a match counts as valid.
-                Dim Valid As Boolean = True
+            ' ReaderID 0 asks for card status only. With no CardID, the caller's ResponseMnemonic
+            ' stands in for the card status, so the badge check runs only when the caller passed
+            ' Active.
+            If Result = ResponseMnemonics.Active AndAlso ReaderID <> 0 Then
                 If LogicalAccessCodeNames Is Nothing Then
                     If CardID <> 0 Then
-                        Valid = Rdr("IsValid")
+                        cm.CommandText = CardAccessQuery
+                        cm.CommandText = cm.CommandText.Replace("@@CardID", CardID)
                     Else
-                        ' A badge format is valid from ActivateAtThreatLevel up to, but not
-                        ' including, DeactivateAtThreatLevel; a zero deactivate level means no
-                        ' upper bound. Example: activate 2 and deactivate 4 admit levels 2 and 3
-                        ' only.
-                        Valid = ThreatLevel >= Rdr("ActivateAtThreatLevel")
-                        If Valid AndAlso Rdr("DeactivateAtThreatLevel") <> 0 Then
-                            Valid = ThreatLevel < Rdr("DeactivateAtThreatLevel")
-                        End If
-                    End If
-                End If
-                If Valid Then
-                    If SkipTimeCodeCheck Then
-                        Result = ResponseMnemonics.Granted_Access
-                    Else
-                        Result = ResponseMnemonics.At_Wrong_Time
-                        ' Rdr is still open on cn and its TimeCodeID is read inside this block. A
-                        ' SqlConnection without multiple active result sets serves one open reader
-                        ' at a time, so the time periods are read over a separate connection.
-                        Using TimeCn As New SqlClient.SqlConnection(CommonDatabase.GetCnString(Server, "multimax", False, False, "", "", 15, False))
-                            TimeCn.Open()
-                            Using TimeCm As New SqlClient.SqlCommand(TimeCodeQuery, TimeCn)
-                                TimeCm.CommandText = TimeCm.CommandText.Replace("%TimeCodeID%", Rdr("TimeCodeID"))
-                                Using TimeRdr As SqlClient.SqlDataReader = TimeCm.ExecuteReader
-                                    While TimeRdr.Read
-                                        ' StartTime and StopTime are minutes after midnight, and
-                                        ' both ends are inclusive; seconds are ignored. Example:
-                                        ' 08:30 is 510, so a 480 to 1020 period grants it, while
-                                        ' 17:01 (1021) does not.
-                                        If TranslateSMSDOWToNET(TimeRdr("DayOfWeek")) = Date_.DayOfWeek AndAlso
-                                            Date_.Hour * 60 + Date_.Minute >= TimeRdr("StartTime") AndAlso
-                                            Date_.Hour * 60 + Date_.Minute <= TimeRdr("StopTime") Then
-                                            Result = ResponseMnemonics.Granted_Access
-                                            Exit While
-                                        End If
-                                    End While
-                                End Using
-                            End Using
-                        End Using
+                        cm.CommandText = BadgeAccessQuery
+                        cm.CommandText = cm.CommandText.Replace("@@BadgeFormatID", BadgeFormatID)
                     End If
                 Else
-                    Result = ResponseMnemonics.At_Wrong_Door
+                    ' An empty name list can match no access group, so the door is refused without a
+                    ' query.
+                    If LogicalAccessCodeNames.Count = 0 Then Return ResponseMnemonics.At_Wrong_Door
+                    cm.CommandText = LogicalAccessQuery
+                    Dim EscapedNames As New List(Of String)
+                    For Each AccessCodeName As String In LogicalAccessCodeNames
+                        EscapedNames.Add(CommonDatabase.EscapeSQL(AccessCodeName))
+                    Next
+                    cm.CommandText = cm.CommandText.Replace("@@AccessGroupNames", Common.ListToString(EscapedNames, "'", ","))
                 End If
+                ' All three queries use @@ReaderID, so it is filled after the path-specific
+                ' placeholder.
+                cm.CommandText = cm.CommandText.Replace("@@ReaderID", ReaderID)
+                Rdr = cm.ExecuteReader
+                ' Only the first row is used. When several paths give this reader, only that row's
+                ' time code and validity are checked.
+                If Not Rdr.Read Then
+                    Result = ResponseMnemonics.At_Wrong_Door
+                Else
+                    ' Logical access rows carry no validity column, so a match counts as valid.
+                    Dim Valid As Boolean = True
+                    If LogicalAccessCodeNames Is Nothing Then
+                        If CardID <> 0 Then
+                            Valid = Rdr("IsValid")
+                        Else
+                            ' A badge format is valid from ActivateAtThreatLevel up to, but not
+                            ' including, DeactivateAtThreatLevel; a zero deactivate level means no
+                            ' upper bound. Example: activate 2 and deactivate 4 admit levels 2 and 3
+                            ' only.
+                            Valid = ThreatLevel >= Rdr("ActivateAtThreatLevel")
+                            If Valid AndAlso Rdr("DeactivateAtThreatLevel") <> 0 Then
+                                Valid = ThreatLevel < Rdr("DeactivateAtThreatLevel")
+                            End If
+                        End If
+                    End If
+                    If Valid Then
+                        If SkipTimeCodeCheck Then
+                            Result = ResponseMnemonics.Granted_Access
+                        Else
+                            Result = ResponseMnemonics.At_Wrong_Time
+                            ' Rdr is still open on cn and its TimeCodeID is read inside this block. A
+                            ' SqlConnection without multiple active result sets serves one open reader
+                            ' at a time, so the time periods are read over a separate connection.
+                            Using TimeCn As New SqlClient.SqlConnection(CommonDatabase.GetCnString(Server, "multimax", False, False, "", "", 15, False))
+                                TimeCn.Open()
+                                Using TimeCm As New SqlClient.SqlCommand(TimeCodeQuery, TimeCn)
+                                    TimeCm.CommandText = TimeCm.CommandText.Replace("%TimeCodeID%", Rdr("TimeCodeID"))
+                                    Using TimeRdr As SqlClient.SqlDataReader = TimeCm.ExecuteReader
+                                        While TimeRdr.Read
+                                            ' StartTime and StopTime are minutes after midnight, and
+                                            ' both ends are inclusive; seconds are ignored. Example:
+                                            ' 08:30 is 510, so a 480 to 1020 period grants it, while
+                                            ' 17:01 (1021) does not.
+                                            If TranslateSMSDOWToNET(TimeRdr("DayOfWeek")) = Date_.DayOfWeek AndAlso
+                                                Date_.Hour * 60 + Date_.Minute >= TimeRdr("StartTime") AndAlso
+                                                Date_.Hour * 60 + Date_.Minute <= TimeRdr("StopTime") Then
+                                                Result = ResponseMnemonics.Granted_Access
+                                                Exit While
+                                            End If
+                                        End While
+                                    End Using
+                                End Using
+                            End Using
+                        End If
+                    Else
+                        Result = ResponseMnemonics.At_Wrong_Door
+                    End If
+                End If
+                Rdr.Close()
             End If
-            Rdr.Close()
-        End If
 
-        cn.Close()
-        Return Result
+            Return Result
+        Finally
+            cn.Close()
+        End Try
 
     End Function
 

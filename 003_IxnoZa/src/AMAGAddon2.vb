@@ -1258,7 +1258,11 @@ Public Module AMAGAddon2
             Rdr = cm.ExecuteReader
             If Rdr.Read Then
                 ms = New IO.MemoryStream(DirectCast(Rdr("Face"), Byte()))
-                Return Image.FromStream(ms)
+                Dim Face As Image = Image.FromStream(ms)
+                ' The image reads from its stream for as long as it is used, so only a failed load
+                ' closes the stream below.
+                ms = Nothing
+                Return Face
             End If
         Catch ex As Exception
         Finally

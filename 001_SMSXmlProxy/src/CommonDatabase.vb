@@ -304,9 +304,10 @@ Module CommonDatabase
         Dim columns As New ArrayList
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+        Dim WasOpen As Boolean = cn.State = ConnectionState.Open
 
         Try
-            cn.Open()
+            If Not WasOpen Then cn.Open()
 
             ' Restrictions are catalog, schema, table and column. Nothing leaves a slot
             ' unfiltered, so only the table name filters.
@@ -318,9 +319,9 @@ Module CommonDatabase
                 columns.Add(r("COLUMN_NAME"))
             Next
 
-        Catch
-
-
+        Finally
+            ' A failure reaches the caller; a connection opened here is closed again.
+            If Not WasOpen Then cn.Close()
         End Try
 
         Return columns
